@@ -1,0 +1,55 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblNotchDepth As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents StatusTxRX As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusModeButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents StatusReceiveOnly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusSpaceBar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusNoiseGate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusXmitOnly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModeStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusReceiveSettings As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusNR As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusClock As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents StatusResetID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusOnTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusNextXmit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusEveryXmit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusDisableCwID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sldCompressor As System.Windows.Forms.TrackBar
+    Friend WithEvents lblComp As System.Windows.Forms.Label
+    Friend WithEvents lblCompTitle As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents prgDspIn As System.Windows.Forms.ProgressBar
+    Friend WithEvents prgDspOut As System.Windows.Forms.ProgressBar
+    Friend WithEvents grpNoiseGate As System.Windows.Forms.GroupBox
+    Friend WithEvents sldNoiseGateLevel As System.Windows.Forms.TrackBar
+    Friend WithEvents lblNoiseGateDelay As System.Windows.Forms.Label
+    Friend WithEvents lblNoiseGateLevel As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents sldNoiseGateDelay As System.Windows.Forms.TrackBar
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CwIdentifierSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CwIdentifierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SerialPortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CatSerialPortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EffectsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVACLevels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadPresetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SavePresetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbPresetList As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+End Class
