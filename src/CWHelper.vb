@@ -543,7 +543,7 @@ Module CwHelper
         Else
             gogo = False
             mstate = MOP_UNINITIALISED
-            MyCWStartStop(False)
+            If Not IsNothing(MyCWStartStop) Then MyCWStartStop(False)
             If Not IsNothing(CwBuffer) AndAlso CwBuffer.Length > 0 Then Array.Clear(CwBuffer, 0, CwBuffer.Length)
             IdBuffer = Trim(IdBuffer)
         End If
