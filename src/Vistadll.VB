@@ -1,5 +1,6 @@
 Module Vistadll
 
+#If Not STANDINS Then
     Public Declare Function GetPlayBackDevice Lib "RenriRexSound.dll" (ByVal MixerNumber As Integer, ByRef Name As String, ByRef Guid As String) As Integer
 
     Public Declare Function GetRecordDevice Lib "RenriRexSound.dll" (ByVal MixerNumber As Integer, ByRef Name As String, ByRef Guid As String) As Integer
@@ -91,6 +92,7 @@ Module Vistadll
     Public Declare Function SetVirtualVolume Lib "RenriRexSound.dll" (ByVal volume As Integer, ByRef error1 As Integer) As Integer
     Public Declare Function SetVirtualMute Lib "RenriRexSound.dll" (ByVal mute As Integer, ByRef error1 As Integer) As Integer
     Public Declare Function GetVirtualMute Lib "RenriRexSound.dll" (ByRef error1 As Integer) As Boolean
+#End If
     Public Sub SetVistaSoundControls(ByVal Settings As String)
         ' volume is passed in a string eg "50,FALSE,..."
         Dim h As Integer

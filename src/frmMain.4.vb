@@ -325,7 +325,11 @@ Partial Public Class frmMain
         'Find the mixer control (First one). This also pops up an error if the control is missing or not registered.
         Try
             ' A missing file and a control that cannot be created both end the program.
+#If STANDINS Then
+            If True Then
+#Else
             If System.IO.File.Exists(System.IO.Path.GetFullPath(Environment.SystemDirectory) & "\MSSMixer100.ocx") Then
+#End If
                 WaveMixer = New MSSMixerCtrl
             Else
                 MsgBox(System.IO.Path.GetFullPath(Environment.SystemDirectory) & "\MSSMixer100.ocx is missing." & vbCr & vbCr & "Please reinstall program", MsgBoxStyle.Critical Or MsgBoxStyle.MsgBoxSetForeground, Application.ProductName)
