@@ -108,16 +108,7 @@ Partial Public Class frmMain
         ' Lets the close messages from CloseForms be processed before the nag dialog opens.
         Application.DoEvents()
 
-        If LicenseGood = False Then
-            Dim nagForm As New frmNag
-            AppEndTime = Now
-
-            ' Button2 is disabled before the nag dialog opens.
-            nagForm.Button2.Enabled = False
-
-            nagForm.ShowDialog()
-        End If
-
+        ' FormClosing shows the nag dialog while unlicensed.
         Try
             ' If Application.Exit throws, the process is ended directly with exit code 0.
             Application.Exit()
@@ -127,7 +118,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' In tray mode a user close only hides the window and cancels the close; shutdown and
         ' Application.Exit closes fall through to the full teardown.
@@ -249,7 +240,7 @@ Partial Public Class frmMain
         If (VACds IsNot Nothing) AndAlso (Not VACds.Disposed) Then VACds?.Dispose()
         If (VACdsb IsNot Nothing) AndAlso (Not VACdsb.Disposed) Then VACdsb?.Dispose()
         If (dscbMic IsNot Nothing) AndAlso (Not dscbMic.Disposed) Then dscbMic?.Dispose()
-        If (dscbLine IsNot Nothing) AndAlso (Not dscbLine.Disposed) Then dscbLine?.Dispose()
+        If (dscMic IsNot Nothing) AndAlso (Not dscMic.Disposed) Then dscMic?.Dispose()
         If (dsb IsNot Nothing) AndAlso (Not dsb.Disposed) Then dsb?.Dispose()
         If (dscLine IsNot Nothing) AndAlso (Not dscLine.Disposed) Then dscLine?.Dispose()
         If (DxNotifyLine IsNot Nothing) AndAlso (Not DxNotifyLine.Disposed) Then DxNotifyLine?.Dispose()
@@ -296,14 +287,14 @@ Partial Public Class frmMain
         CloseSoundCard(False)
 
 
-        If WaveMixer IsNot Nothing Then
+        If VACMixer IsNot Nothing Then
             ' VAC and receive mixer states are only saved under the current preset here, not
             ' restored.
             If VACMixer.MixerNumber <> -1 Then
                 Dim ty As String = VACMixer.GetMixerState(state)
                 If ty IsNot Nothing Then
                     If state = 0 Then
-                        SaveSetting(CurrentPreset, "Devices", "VACWaveSettings", ty)
+                        SaveSetting(CurrentPreset, "Devices", "VacLevels", ty)
                     End If
                 End If
             End If
@@ -315,7 +306,7 @@ Partial Public Class frmMain
 
                 If ty IsNot Nothing Then
                     If state = 0 Then
-                        SaveSetting(CurrentPreset, "Devices", "RxWaveSettings", ty)
+                        SaveSetting(CurrentPreset, "Devices", "RxWaveLevels", ty)
                     End If
                 End If
             End If
@@ -475,6 +466,8 @@ Partial Public Class frmMain
             NoisegateTimer?.Start()
             grpNoiseGate.ForeColor = Color.ForestGreen
             NoiseGateOn = True
+            ' In the noise gate mode the gate opening keys the radio.
+            If EqMode = 2 AndAlso Not RadioInTx Then SetXcvrTxRx(True)
         End If
 
     End Sub
@@ -484,6 +477,7 @@ Partial Public Class frmMain
         If NoiseGateLevel = 0 Then Exit Sub
         grpNoiseGate.ForeColor = SystemColors.ControlText
         NoiseGateOn = False
+        If EqMode = 2 AndAlso RadioInTx Then SetXcvrTxRx(False)
     End Sub
 
 End Class

@@ -46,6 +46,7 @@ Partial Public Class frmSettings
             ' Fill the Combo Boxes...
             cmbPrimaryPort.Items.Clear()
             cmbSecondPort.Items.Clear()
+            cmbCatPort.Items.Clear()
             cmbPrimaryPort.Items.AddRange(osPortEnum)
             cmbCatPort.Items.AddRange(osPortEnum)
             cmbSecondPort.Items.AddRange(osPortEnum)
@@ -64,6 +65,9 @@ Partial Public Class frmSettings
         ' UBound on the two-dimensional TransmitSignals gives the last row; column 0 is the
         ' display name and column 1 the value read back in the change handler.
         Dim TxSignalCount = UBound(TransmitSignals)
+        cmbSignalTo.Items.Clear()
+        cmbCatTxSignal.Items.Clear()
+        cmbDefaultList.Items.Clear()
         For i = 0 To TxSignalCount
             cmbSignalTo.Items.Add(TransmitSignals(i, 0))
             cmbCatTxSignal.Items.Add(TransmitSignals(i, 0))
@@ -103,7 +107,7 @@ Partial Public Class frmSettings
         cmbCatPolling.SelectedItem = GetSetting(CurrentPreset, "SerialPort", cmbCatPolling.Name, 50)
 
         cmbSecondPortTo.SelectedItem = GetSetting(CurrentPreset, "SerialPort", cmbSecondPortTo.Name, "RTS")
-        cmbSecondPortFrom.SelectedItem = GetSetting(CurrentPreset, "SerialPort", cmbSignalFrom.Name, "CTS")
+        cmbSecondPortFrom.SelectedItem = GetSetting(CurrentPreset, "SerialPort", cmbSecondPortFrom.Name, "CTS")
 
         cmbCATPriority.SelectedIndex = GetSetting(CurrentPreset, "SerialPort", cmbCATPriority.Name, 2)
         chkListenDtr.Checked = CBool(GetSetting(CurrentPreset, "SerialPort", "ListenDtr", False))
@@ -199,8 +203,8 @@ Partial Public Class frmSettings
         lblPttHang.Text = CStr(sldPttHang.Value) & " ms"
         cmbSpaceBarKey.SelectedIndex = GetSetting(CurrentPreset, "Misc", cmbSpaceBarKey.Name, 0)
 
-        btnToggle.Checked = CStr(GetSetting(CurrentPreset, "Misc", btnToggle.Name, False))
-        btnHoldDown.Checked = CStr(GetSetting(CurrentPreset, "Misc", btnHoldDown.Name, True))
+        btnToggle.Checked = CStr(GetSetting(CurrentPreset, "Misc", btnToggle.Name, True))
+        btnHoldDown.Checked = CStr(GetSetting(CurrentPreset, "Misc", btnHoldDown.Name, False))
 
         cmdApply.Enabled = False
 

@@ -173,7 +173,7 @@ Partial Public Class frmSettings
 
         ' SaveSetting keys are stored in the registry, whose value names ignore case, so this
         ' matches the "OtherCatCivAddress" key read when the signal changes.
-        SaveSetting(CurrentPreset, "SerialPort", "OtherCatCIVAddress", sender.text.toupper)
+        SaveSetting(CurrentPreset, "SerialPort", "OtherCatCivAddress", sender.text.toupper)
     End Sub
 
     Private Sub chkUseCatKeying_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkUseCatKeying.CheckedChanged
@@ -183,7 +183,7 @@ Partial Public Class frmSettings
         cmdApply.Enabled = True
     End Sub
 
-    Private Sub chkListenDtr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkListenDtr_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkListenDtr.CheckedChanged
         SaveSetting(CurrentPreset, "SerialPort", "ListenDtr", sender.Checked)
         Dirty = True
         cmdApply.Enabled = True
@@ -280,7 +280,7 @@ Partial Public Class frmSettings
 
     End Sub
 
-    Private Sub cmbDefaults_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbDefaults_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbDefaultList.SelectedIndexChanged
         Dim sel As String = cmbDefaultList.SelectedItem
         ' Select Case True takes the first matching branch, so a name containing "Ic" gets Icom
         ' defaults even if it also contains another maker's tag.
@@ -339,7 +339,7 @@ Partial Public Class frmSettings
         cmdApply.Enabled = True
     End Sub
 
-    Private Sub cmbSecondPort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSecondPort_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSecondPort.SelectedIndexChanged
         ' Dirty is set even when a clash stops the save.
         If Not PortConflicts() Then
             SaveSetting(CurrentPreset, "SerialPort", sender.name, sender.selecteditem)
@@ -396,14 +396,14 @@ Partial Public Class frmSettings
         cmdApply.Enabled = True
     End Sub
 
-    Private Sub cmbSecondPortFrom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbSecondPortFrom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbSecondPortFrom.SelectedIndexChanged
         SaveSetting(CurrentPreset, "SerialPort", sender.name, sender.selecteditem)
         Dirty = True
         cmdApply.Enabled = True
     End Sub
 
 
-    Private Sub chkTuneKeyRadio_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkTuneKeyRadio_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkTuneKeyRadio.CheckedChanged
         SaveSetting(CurrentPreset, "CW", sender.name, sender.checked)
         Dirty = True
         cmdApply.Enabled = True
@@ -438,13 +438,13 @@ Partial Public Class frmSettings
         Help.ShowHelp(New Form, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, HelpMsg)
     End Sub
 
-    Private Sub txtCallSign_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCallSign_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCallSign.TextChanged
         cmdApply.Enabled = True
         Dirty = True
     End Sub
 
 
-    Private Sub cmbCATPriority_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cmbCATPriority_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbCATPriority.SelectedIndexChanged
         ' This stores the selected index, not the text, unlike the other combos here.
         SaveSetting(CurrentPreset, "SerialPort", sender.Name, sender.selectedindex)
         Dirty = True
@@ -452,13 +452,13 @@ Partial Public Class frmSettings
     End Sub
 
 
-    Private Sub chkApplyDelay_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkApplyDelay_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkApplyDelay.CheckedChanged
         SaveSetting(CurrentPreset, "Misc", "DelayAllModes", sender.checked)
         Dirty = True
         cmdApply.Enabled = True
     End Sub
 
-    Private Sub chkWaitUntilUnkey_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkWaitUntilUnkey_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkWaitUntilUnkey.CheckedChanged
         SaveSetting(CurrentPreset, "CW", "chkWaitUntilUnkey", sender.Checked)
         Dirty = True
         cmdApply.Enabled = True

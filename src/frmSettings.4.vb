@@ -1,7 +1,7 @@
 Partial Public Class frmSettings
     Inherits System.Windows.Forms.Form
 
-    Private Sub chkCTSRTSsame_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub chkCTSRTSsame_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkCTSRTSsame.CheckedChanged
         ' sender.checked is late-bound, so this needs Option Strict Off.
         SaveSetting(CurrentPreset, "Misc", "RTSCTSame", sender.checked)
         Dirty = True
@@ -18,13 +18,16 @@ Partial Public Class frmSettings
 
     End Sub
 
-    Private Sub CheckBoxEcho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub CheckBoxEcho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxEcho.Click
+        SaveSetting(CurrentPreset, "Reverb", "CheckBoxEcho", CheckBoxEcho.Checked)
+        frmMain.SetEffects()
+        Dirty = True
+        cmdApply.Enabled = True
     End Sub
 
     Public WithEvents DetectRadio As frmFindRadio
 
-    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button1.Click
         DetectRadio = New frmFindRadio
         DetectRadio.RadioType = cmbSignalTo.SelectedItem.ToString
         DetectRadio.Text = "Find: " + cmbSignalTo.SelectedItem.ToString
@@ -48,11 +51,10 @@ Partial Public Class frmSettings
         ' are shown.
         cmbPrimaryPort.Items.Clear()
         Dim Ports() As String = My.Forms.frmMain.GetOrderedPortNames
-
+        If Ports.Length = 0 Then Exit Sub
 
         cmbPrimaryPort.Items.AddRange(Ports)
-        ' With no stored value this falls back to the first listed port; an empty port list makes
-        ' Ports(0) throw IndexOutOfRangeException.
+        ' With no stored value this falls back to the first listed port.
         cmbPrimaryPort.SelectedItem = GetSetting(CurrentPreset, "SerialPort", cmbPrimaryPort.Name, Ports(0))
 
     End Sub

@@ -33,7 +33,7 @@ Public Class frmSmallSpaceBar
         ' Setting Checked raises CheckedChanged, which applies TopMost and the taskbar choice;
         ' with nothing stored the window starts on top. A stored False raises no event, since the
         ' box starts unchecked.
-        CheckBox1.Checked = GetSetting(CurrentPreset, "Windows", "SmallSpaceBar", True)
+        CheckBox1.Checked = GetSetting(Application.ProductName, "Windows", "SmallSpaceBar", True)
         ' GetWindowPos
         GetWindowPos(Me)
     End Sub

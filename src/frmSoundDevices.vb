@@ -128,11 +128,11 @@ Public Class frmSoundDevices
                     End If
                 Next i
             Catch ex As Exception
-                cmbPlayback.SelectedIndex = -1
+                cmbRxPlayback.SelectedIndex = -1
             End Try
 
             Dim VacDevice As String
-            VacDevice = GetSetting(CurrentPreset, "Devices", "VacDevice", "")
+            VacDevice = GetSetting(CurrentPreset, "Devices", "VACdevice", "")
 
             For i = 1 To OutputDevices.Count - 1
                 ' Only output devices whose description contains "Virtual" are offered as VAC
@@ -398,7 +398,7 @@ Public Class frmSoundDevices
 
             ' Save RxPlayback device 
             If cmbRxPlayback.SelectedIndex <> -1 Then
-                SaveSetting(CurrentPreset, "Devices", "RXOutput", OutputDevices(cmbRxPlayback.SelectedIndex + 1).Description)
+                SaveSetting(CurrentPreset, "Devices", "RxOutput", OutputDevices(cmbRxPlayback.SelectedIndex + 1).Description)
             Else
                 MsgBox("Rx Playback Device is not Selected", MsgBoxStyle.Information, Application.ProductName)
                 Return False
@@ -464,7 +464,7 @@ Public Class frmSoundDevices
         If chkDisableVac.Checked Or cmbVac.SelectedIndex = -1 Or cmbVac.Items.Count = 0 Then
             ' With no VAC, the output-device mute is cleared both in the stored setting and in the
             ' running main form.
-            SaveSetting(CurrentPreset, "Devices", "VacDevice", "")
+            SaveSetting(CurrentPreset, "Devices", "VACdevice", "")
             SaveSetting(CurrentPreset, "Devices", "MuteOutputDevice", False)
             frmMain.MuteOutputDevice = False
         Else
@@ -480,14 +480,14 @@ Public Class frmSoundDevices
                 If bFound Then
                     ' The i from the loop is valid here only because the loop exits as soon as the
                     ' device is found.
-                    SaveSetting(CurrentPreset, "Devices", "VacDevice", OutputDevices(i).Description)
+                    SaveSetting(CurrentPreset, "Devices", "VACdevice", OutputDevices(i).Description)
                     If btnPreVac.Checked Then
                         SaveSetting(CurrentPreset, "Devices", "VacInOut", 0)
                     Else
                         SaveSetting(CurrentPreset, "Devices", "VacInOut", 1)
                     End If
                 Else
-                    SaveSetting(CurrentPreset, "Devices", "VacDevice", "")
+                    SaveSetting(CurrentPreset, "Devices", "VACdevice", "")
                     If btnPreVac.Checked Then
                         SaveSetting(CurrentPreset, "Devices", "VacInOut", 0)
                     Else

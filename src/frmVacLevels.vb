@@ -20,7 +20,7 @@ Public Class frmVacLevels
             chkVacMasterMute.Checked = GetVirtualMute(b) 'Still need ByRef
 
             ' A return of 0 means success; otherwise the slider is zeroed and disabled.
-            If frmMain.VACMixer.GetGenericVolume(1024, 32, volume, db) = 0 Then
+            If frmMain.VACMixer.GetGenericVolume(1024, 31, volume, db) = 0 Then
                 sldWave.Value = volume
                 sldWave.Enabled = True
             Else
@@ -63,7 +63,7 @@ Public Class frmVacLevels
         Dim result As Integer
         ' Scroll fires only on user moves, so the value set in Load is not written back.
         SetVirtualVolume(sender.value, result) 'Range 0-100 (Vac : 0-65535)
-        SaveSetting(CurrentPreset, "Devices", "VAcMasterLevel", sender.value)
+        SaveSetting(CurrentPreset, "Devices", "VACMasterLevel", sender.value)
     End Sub
 
     Private Sub chkVacMasterMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkVacMasterMute.CheckedChanged

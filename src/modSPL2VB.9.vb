@@ -4,6 +4,8 @@ Partial Module modSPL2VB
     Public Const NSP_NoScale As Integer = 16
     Public Const NSP_NoBitRev As Integer = 32
     Public Const NSP_WtByFilter As Integer = 10
+    Public Const NSP_Forw As Integer = 1
+    Public Const NSP_Inv As Integer = 2
 
     Public Function nspdMax(ByRef vec() As Double, ByVal n As Integer) As Double
         nspdMax = nspdMaxP(vec(LBound(vec)), n)
@@ -19,9 +21,20 @@ Partial Module modSPL2VB
 
     ' The nsp.dll entry points that the wrappers of this module call, each under the wrapper's name
     ' plus P, declared as the Conv2D and Filter2D ones are: arrays go as their first element ByRef.
+    ' Those that the equalizer and the graph call have a managed replacement in stubs/Nsp.
+#If Not STANDINS Then
     Public Declare Function nspdMaxP Lib "nsp.dll" Alias "nspdMax" (ByRef vec As Double, ByVal n As Int32) As Double
     Public Declare Sub nspdbMpy1P Lib "nsp.dll" Alias "nspdbMpy1" (ByVal val As Double, ByRef vec As Double, ByVal n As Int32)
     Public Declare Sub nspLmsFreeP Lib "nsp.dll" Alias "nspLmsFree" (ByRef statePtr As NSPLmsState)
+    Public Declare Sub nspdbFloatToInt16P Lib "nsp.dll" Alias "nspdbFloatToInt" (ByRef Src As Double, ByRef Dst As Int16, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
+    Public Declare Sub nspdbInt16ToFloatP Lib "nsp.dll" Alias "nspdbIntToFloat" (ByRef Src As Int16, ByRef Dst As Double, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
+    Public Declare Sub nspdWinHannP Lib "nsp.dll" Alias "nspdWinHann" (ByRef Vec As Double, ByVal N As Int32)
+    Public Declare Sub nspdRealFftNipP Lib "nsp.dll" Alias "nspdRealFftNip" (ByRef inSamps As Double, ByRef OutSamps As DCplx, ByVal Order As Int32, ByVal FLAGS As Int32)
+    Public Declare Sub nspdCcsFftNipP Lib "nsp.dll" Alias "nspdCcsFftNip" (ByRef inSamps As DCplx, ByRef OutSamps As Double, ByVal Order As Int32, ByVal FLAGS As Int32)
+    Public Declare Sub nspdFirBandpassP Lib "nsp.dll" Alias "nspdFirBandpass" (ByVal rLowFreq As Double, ByVal rHighFreq As Double, ByRef taps As Double, ByVal tapsLen As Int16, ByVal winType As Int16, ByVal doNormal As Int16)
+    Public Declare Sub nspdLmsInitP Lib "nsp.dll" Alias "nspdLmsInit" (ByVal lmsType As Int32, ByRef tapVals As Double, ByVal tapsLenn As Int32, ByRef dlyVals As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+    Public Declare Sub nspdbLmsDesP Lib "nsp.dll" Alias "nspdbLmsDes" (ByRef statePtr As NSPLmsState, ByRef inSamps As Double, ByRef desSamps As Double, ByRef OutSamps As Double, ByVal numIters As Int32)
+#End If
     Public Declare Sub nspzbCplxTo2RealP Lib "nsp.dll" Alias "nspzbCplxTo2Real" (ByRef Src As DCplx, ByRef DstReal As Double, ByRef DstImag As Double, ByVal N As Int32)
     Public Declare Sub nspvbCplxTo2RealP Lib "nsp.dll" Alias "nspvbCplxTo2Real" (ByRef Src As WCplx, ByRef DstReal As Int16, ByRef DstImag As Int16, ByVal N As Int32)
     Public Declare Sub nspcbMagP Lib "nsp.dll" Alias "nspcbMag" (ByRef Src As SCplx, ByRef mag As Single, ByVal N As Int32)
@@ -46,13 +59,11 @@ Partial Module modSPL2VB
     Public Declare Sub nspsbFloatToInt16P Lib "nsp.dll" Alias "nspsbFloatToInt" (ByRef Src As Single, ByRef Dst As Int16, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsbFloatToInt32P Lib "nsp.dll" Alias "nspsbFloatToInt" (ByRef Src As Single, ByRef Dst As Int32, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspdbFloatToInt8P Lib "nsp.dll" Alias "nspdbFloatToInt" (ByRef Src As Double, ByRef Dst As Byte, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
-    Public Declare Sub nspdbFloatToInt16P Lib "nsp.dll" Alias "nspdbFloatToInt" (ByRef Src As Double, ByRef Dst As Int16, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspdbFloatToInt32P Lib "nsp.dll" Alias "nspdbFloatToInt" (ByRef Src As Double, ByRef Dst As Int32, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsbInt8ToFloatP Lib "nsp.dll" Alias "nspsbIntToFloat" (ByRef Src As Byte, ByRef Dst As Single, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsbInt16ToFloatP Lib "nsp.dll" Alias "nspsbIntToFloat" (ByRef Src As Int16, ByRef Dst As Single, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsbInt32ToFloatP Lib "nsp.dll" Alias "nspsbIntToFloat" (ByRef Src As Int32, ByRef Dst As Single, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspdbInt8ToFloatP Lib "nsp.dll" Alias "nspdbIntToFloat" (ByRef Src As Byte, ByRef Dst As Double, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
-    Public Declare Sub nspdbInt16ToFloatP Lib "nsp.dll" Alias "nspdbIntToFloat" (ByRef Src As Int16, ByRef Dst As Double, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspdbInt32ToFloatP Lib "nsp.dll" Alias "nspdbIntToFloat" (ByRef Src As Int32, ByRef Dst As Double, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsbFloatToFix8P Lib "nsp.dll" Alias "nspsbFloatToFix" (ByRef Src As Single, ByRef Dst As Byte, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal fractBits As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsbFloatToFix16P Lib "nsp.dll" Alias "nspsbFloatToFix" (ByRef Src As Single, ByRef Dst As Int16, ByVal lenn As Int32, ByVal wordSize As Int32, ByVal fractBits As Int32, ByVal FLAGS As Int32)
@@ -160,7 +171,6 @@ Partial Module modSPL2VB
     Public Declare Sub nspvWinHammingP Lib "nsp.dll" Alias "nspvWinHamming" (ByRef Vec As WCplx, ByVal N As Int32)
     Public Declare Sub nspsWinHannP Lib "nsp.dll" Alias "nspsWinHann" (ByRef Vec As Single, ByVal N As Int32)
     Public Declare Sub nspcWinHannP Lib "nsp.dll" Alias "nspcWinHann" (ByRef Vec As SCplx, ByVal N As Int32)
-    Public Declare Sub nspdWinHannP Lib "nsp.dll" Alias "nspdWinHann" (ByRef Vec As Double, ByVal N As Int32)
     Public Declare Sub nspzWinHannP Lib "nsp.dll" Alias "nspzWinHann" (ByRef Vec As DCplx, ByVal N As Int32)
     Public Declare Sub nspwWinHannP Lib "nsp.dll" Alias "nspwWinHann" (ByRef Vec As Int16, ByVal N As Int32)
     Public Declare Sub nspvWinHannP Lib "nsp.dll" Alias "nspvWinHann" (ByRef Vec As WCplx, ByVal N As Int32)
@@ -218,14 +228,12 @@ Partial Module modSPL2VB
     Public Declare Sub nspsRealFftP Lib "nsp.dll" Alias "nspsRealFft" (ByRef Samps As Single, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsRealFftNipP Lib "nsp.dll" Alias "nspsRealFftNip" (ByRef inSamps As Single, ByRef OutSamps As SCplx, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspdRealFftP Lib "nsp.dll" Alias "nspdRealFft" (ByRef Samps As Double, ByVal Order As Int32, ByVal FLAGS As Int32)
-    Public Declare Sub nspdRealFftNipP Lib "nsp.dll" Alias "nspdRealFftNip" (ByRef inSamps As Double, ByRef OutSamps As DCplx, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspwRealFftP Lib "nsp.dll" Alias "nspwRealFft" (ByRef Samps As Int16, ByVal Order As Int32, ByVal FLAGS As Int32, ByVal ScaleMode As Int32, ByRef ScaleFactor As Int32)
     Public Declare Sub nspwRealFftNipP Lib "nsp.dll" Alias "nspwRealFftNip" (ByRef inSamps As Int16, ByRef OutSamps As WCplx, ByVal Order As Int32, ByVal FLAGS As Int32, ByVal ScaleMode As Int32, ByRef ScaleFactor As Int32)
     Public Declare Sub nspsCcsFftP Lib "nsp.dll" Alias "nspsCcsFft" (ByRef Samps As Single, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspdCcsFftP Lib "nsp.dll" Alias "nspdCcsFft" (ByRef Samps As Double, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspwCcsFftP Lib "nsp.dll" Alias "nspwCcsFft" (ByRef Samps As Int16, ByVal Order As Int32, ByVal FLAGS As Int32, ByVal ScaleMode As Int32, ByRef ScaleFactor As Int32)
     Public Declare Sub nspsCcsFftNipP Lib "nsp.dll" Alias "nspsCcsFftNip" (ByRef inSamps As SCplx, ByRef OutSamps As Single, ByVal Order As Int32, ByVal FLAGS As Int32)
-    Public Declare Sub nspdCcsFftNipP Lib "nsp.dll" Alias "nspdCcsFftNip" (ByRef inSamps As DCplx, ByRef OutSamps As Double, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspwCcsFftNipP Lib "nsp.dll" Alias "nspwCcsFftNip" (ByRef inSamps As WCplx, ByRef OutSamps As Int16, ByVal Order As Int32, ByVal FLAGS As Int32, ByVal ScaleMode As Int32, ByRef ScaleFactor As Int32)
     Public Declare Sub nspsReal2FftP Lib "nsp.dll" Alias "nspsReal2Fft" (ByRef xSamps As Single, ByRef ySamps As Single, ByVal Order As Int32, ByVal FLAGS As Int32)
     Public Declare Sub nspsReal2FftNipP Lib "nsp.dll" Alias "nspsReal2FftNip" (ByRef xInSamps As Single, ByRef xOutSamps As SCplx, ByRef yInSamps As Single, ByRef yOutSamps As SCplx, ByVal Order As Int32, ByVal FLAGS As Int32)
@@ -343,7 +351,6 @@ Partial Module modSPL2VB
     Public Declare Sub nspwFirSetDlylP Lib "nsp.dll" Alias "nspwFirSetDlyl" (ByRef inDlyl As Int16, ByRef statePtr As NSPFirState)
     Public Declare Sub nspdFirLowpassP Lib "nsp.dll" Alias "nspdFirLowpass" (ByVal rFreq As Double, ByRef taps As Double, ByVal tapsLen As Int16, ByVal winType As NSP_WindowType, ByVal doNormal As Int16)
     Public Declare Sub nspdFirHighpassP Lib "nsp.dll" Alias "nspdFirHighpass" (ByVal rFreq As Double, ByRef taps As Double, ByVal tapsLen As Int16, ByVal winType As NSP_WindowType, ByVal doNormal As Int16)
-    Public Declare Sub nspdFirBandpassP Lib "nsp.dll" Alias "nspdFirBandpass" (ByVal rLowFreq As Double, ByVal rHighFreq As Double, ByRef taps As Double, ByVal tapsLen As Int16, ByVal winType As Int16, ByVal doNormal As Int16)
     Public Declare Sub nspdFirBandstopP Lib "nsp.dll" Alias "nspdFirBandstop" (ByVal rLowFreq As Double, ByVal rHighFreq As Double, ByRef taps As Double, ByVal tapsLen As Int16, ByVal winType As NSP_WindowType, ByVal doNormal As Int16)
     Public Declare Sub nspsLmslInitP Lib "nsp.dll" Alias "nspsLmslInit" (ByVal lmsType As Int32, ByRef taps As Single, ByVal tapsLenn As Int32, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef tapStPtr As NSPLmsTapState)
     Public Declare Sub nspsLmslInitMrP Lib "nsp.dll" Alias "nspsLmslInitMr" (ByVal lmsType As Int32, ByRef taps As Single, ByVal tapsLenn As Int32, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef tapStPtr As NSPLmsTapState)
@@ -407,7 +414,6 @@ Partial Module modSPL2VB
     Public Declare Sub nspcLmsInitMrP Lib "nsp.dll" Alias "nspcLmsInitMr" (ByVal lmsType As Int32, ByRef tapVals As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals As SCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
     Public Declare Sub nspscLmsInitP Lib "nsp.dll" Alias "nspscLmsInit" (ByVal lmsType As Int32, ByRef tapVals As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals As Single, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
     Public Declare Sub nspscLmsInitMrP Lib "nsp.dll" Alias "nspscLmsInitMr" (ByVal lmsType As Int32, ByRef tapVals As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals As Single, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
-    Public Declare Sub nspdLmsInitP Lib "nsp.dll" Alias "nspdLmsInit" (ByVal lmsType As Int32, ByRef tapVals As Double, ByVal tapsLenn As Int32, ByRef dlyVals As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
     Public Declare Sub nspdLmsInitMrP Lib "nsp.dll" Alias "nspdLmsInitMr" (ByVal lmsType As Int32, ByRef tapVals As Double, ByVal tapsLenn As Int32, ByRef dlyVals As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
     Public Declare Sub nspzLmsInitP Lib "nsp.dll" Alias "nspzLmsInit" (ByVal lmsType As Int32, ByRef tapVals As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals As DCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
     Public Declare Sub nspzLmsInitMrP Lib "nsp.dll" Alias "nspzLmsInitMr" (ByVal lmsType As Int32, ByRef tapVals As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals As DCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
@@ -444,7 +450,6 @@ Partial Module modSPL2VB
     Public Declare Sub nspcbLmsDesP Lib "nsp.dll" Alias "nspcbLmsDes" (ByRef statePtr As NSPLmsState, ByRef inSamps As SCplx, ByRef desSamps As SCplx, ByRef OutSamps As SCplx, ByVal numIters As Int32)
     Public Declare Function nspscLmsDesP Lib "nsp.dll" Alias "nspscLmsDes" (ByRef statePtr As NSPLmsState, ByVal samp As Single, ByVal desRe As Single, ByVal desIm As Single) As SCplx
     Public Declare Sub nspscbLmsDesP Lib "nsp.dll" Alias "nspscbLmsDes" (ByRef statePtr As NSPLmsState, ByRef inSamps As Single, ByRef desSamps As SCplx, ByRef OutSamps As SCplx, ByVal numIters As Int32)
-    Public Declare Sub nspdbLmsDesP Lib "nsp.dll" Alias "nspdbLmsDes" (ByRef statePtr As NSPLmsState, ByRef inSamps As Double, ByRef desSamps As Double, ByRef OutSamps As Double, ByVal numIters As Int32)
     Public Declare Function nspzLmsDesP Lib "nsp.dll" Alias "nspzLmsDes" (ByRef statePtr As NSPLmsState, ByVal sampRe As Double, ByVal sampIm As Double, ByVal desRe As Double, ByVal desIm As Double) As DCplx
     Public Declare Sub nspzbLmsDesP Lib "nsp.dll" Alias "nspzbLmsDes" (ByRef statePtr As NSPLmsState, ByRef inSamps As DCplx, ByRef desSamps As DCplx, ByRef OutSamps As DCplx, ByVal numIters As Int32)
     Public Declare Function nspdzLmsDesP Lib "nsp.dll" Alias "nspdzLmsDes" (ByRef statePtr As NSPLmsState, ByVal samp As Double, ByVal desRe As Double, ByVal desIm As Double) As DCplx

@@ -14,7 +14,7 @@ Namespace My
 
         End Sub
 
-        Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs)
+        Private Sub MyApplication_UnhandledException(ByVal sender As Object, ByVal e As Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs) Handles Me.UnhandledException
             ' Assigning here replaces any earlier report text before the lines below append to it.
             My.Forms.frmException.txtError.Text = "RenriRex 10 Band Equalizer 2012"
             My.Forms.frmException.txtError.Text &= vbCrLf & "Build Date :" & My.Settings.BuildDate.ToString()

@@ -377,7 +377,7 @@ Namespace Microsoft.DirectX.DirectSound
             For i = 0 To samples.Length - 1
                 samples(i) = CShort(Math.Round(BitConverter.ToInt16(Data, CInt((fromByte + i * 2) Mod Data.Length)) * gain))
             Next
-            speaker.Mix(samples, fromByte - playFrom)
+            speaker.Mix(samples, playFrom + fromByte)
         End Sub
 
         Public Function SetEffects(ByVal descriptions As EffectDescription()) As EffectsReturnValue()
