@@ -7,8 +7,8 @@ Imports WindowsApplication1.modSPL2VB
 ''' settings are those of the preset's ControlGroup, "Rx"-prefixed while receiving.
 ''' </summary>
 Module modDSP
-    ' The microphone gain slider, 0 to 100; the transmit output is scaled by TxGain / 50 and the
-    ' tune tone is 163 * TxGain.
+    ' The microphone gain slider, 0 to 100; the transmit output is scaled by TxGain / 40 (the
+    ' default 40 leaves it as it is) and the tune tone is 163 * TxGain.
     Public TxGain As Double
     ' The band gains (50, 100, 200, 400, 800 Hz, 1.2, 1.6, 2.0, 2.4, 3.2 kHz), bass and treble, as
     ' amplitude ratios.
@@ -50,7 +50,7 @@ Module modDSP
     Private Notch() As Double = {1, 0, 0, 0, 0}
     Private NotchState(3) As Double
     ' The noise reduction predicts each sample from those NrDelay samples and more before it.
-    Private Const NrTaps As Integer = 32
+    Private Const NrTaps As Integer = 64
     Private Const NrDelay As Integer = 8
     Private NrHistory(NrDelay - 1) As Double
 
@@ -62,6 +62,10 @@ Module modDSP
         Return Val(GetSetting(CurrentPreset, ControlGroup, Prefix() & key, defaultValue))
     End Function
 
+    Private Function Switch(ByVal key As String) As Boolean
+        Return CBool(GetSetting(CurrentPreset, ControlGroup, Prefix() & key, "False"))
+    End Function
+
     ''' <summary>Reloads the gains and switches from the settings.</summary>
     Public Sub SetDspVariables()
         SampleRate = CDbl(GetSetting(CurrentPreset, "Devices", "SampleRate", "22050"))
@@ -71,13 +75,13 @@ Module modDSP
         Pseudo = CInt(GetSetting(CurrentPreset, "Devices", "Pseudo", "0"))
         NoiseGateLevel = Val(GetSetting(CurrentPreset, ControlGroup, "sldNoiseGateLevel", "0")) * 10
         If CBool(GetSetting(CurrentPreset, "Misc", "chkGateLevelRange", "False")) Then NoiseGateLevel *= 2
-        NotchOn = CBool(Setting("StatusNotch", "0"))
-        AgcOn = CBool(Setting("StatusAGC", "0"))
-        Dim nr = CBool(Setting("StatusNR", "0"))
+        NotchOn = Switch("StatusNotch")
+        AgcOn = Switch("StatusAGC")
+        Dim nr = Switch("StatusNR")
         If nr And Not NrOn Then
             Dim weights(NrTaps - 1) As Double, delayLine(NrTaps - 1) As Double
             nspLmsFree(lmsSt)
-            nspdLmsInit(0, weights, NrTaps, delayLine, 0.01, 0, 0, lmsSt)
+            nspdLmsInit(0, weights, NrTaps, delayLine, 0.002, 0, 0, lmsSt)
         End If
         NrOn = nr
     End Sub
@@ -220,7 +224,7 @@ Module modDSP
             Next
         End If
 
-        If transmit Then nspdbMpy1(TxGain / 50, x, Frames)
+        If transmit Then nspdbMpy1(TxGain / 40, x, Frames)
         ' AGC: brings the peak towards half scale, with at most 20 dB of gain; it cuts at once and
         ' rises slowly.
         If AgcOn Then
