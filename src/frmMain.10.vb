@@ -253,17 +253,18 @@ Partial Public Class frmMain
         If Not start OrElse CwDsb Is Nothing OrElse (CwFeeder IsNot Nothing AndAlso CwFeeder.IsAlive) Then Exit Sub
         If Not TuneSignal OrElse CBool(GetSetting(CurrentPreset, "CW", "chkTuneKeyRadio", "True")) Then SetXcvrTxRx(True)
         CwFeeder = New Thread(AddressOf FeedCw) With {.IsBackground = True}
-        CwFeeder.Start()
+        ' cwtx calls this before it sets the message up: the feeder starts once it has returned.
+        BeginInvoke(New MethodInvoker(AddressOf CwFeeder.Start))
     End Sub
 
     Private Sub FeedCw()
         Dim slots = CwDsb.Caps.BufferBytes \ CAPTURESIZE
-        Dim blockTime = TimeSpan.FromSeconds(CAPTURESIZE \ 4 / CDbl(GetSetting(CurrentPreset, "Devices", "SampleRate", "22050")))
+        Dim blockTime = TimeSpan.FromSeconds((CAPTURESIZE \ 4) / CDbl(GetSetting(CurrentPreset, "Devices", "SampleRate", "22050")))
         Dim block(CAPTURESIZE \ 2 - 1) As Short
         Dim clock = Diagnostics.Stopwatch.StartNew()
         Dim written = 0
         Try
-            Do While CwHelper.IsSending() AndAlso Not isClosing
+            Do
                 ' Two blocks ahead of the play cursor.
                 While clock.Elapsed < TimeSpan.FromTicks(blockTime.Ticks * (written - 2)) AndAlso CwHelper.IsSending()
                     Thread.Sleep(5)
@@ -276,7 +277,7 @@ Partial Public Class frmMain
                     CwDsb.Play(0, Microsoft.DirectX.DirectSound.BufferPlayFlags.Looping)
                     clock.Restart()
                 End If
-            Loop
+            Loop While CwHelper.IsSending() AndAlso Not isClosing
             ' What is written plays out before the key comes up.
             While clock.Elapsed < TimeSpan.FromTicks(blockTime.Ticks * written) AndAlso Not isClosing
                 Thread.Sleep(5)

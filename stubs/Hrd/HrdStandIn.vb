@@ -31,7 +31,7 @@ Module HrdStandIn
                 If head Is Nothing Then Exit While
                 Dim rest = ReadExactly(stream, BitConverter.ToInt32(head, 0) - 4)
                 If rest Is Nothing Then Exit While
-                Dim command = Encoding.Unicode.GetString(rest, 12, rest.Length - 12).TrimEnd(ChrW(0))
+                Dim command = Encoding.Unicode.GetString(rest, 12, ((rest.Length - 12) \ 2) * 2).TrimEnd(ChrW(0))
                 Dim reply = Encoding.Unicode.GetBytes(Answer(command) & ChrW(0) & ChrW(0))
                 Dim frame(16 + reply.Length - 1) As Byte
                 BitConverter.GetBytes(frame.Length).CopyTo(frame, 0)
