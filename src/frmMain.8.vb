@@ -26,6 +26,7 @@ Partial Public Class frmMain
         If GetSetting(Application.ProductName, "FirstRun", "FirstRun", "True") <> "False" Then FirstTimeRun()
         GetWindowPos(Me)
         VerifyThread.RunWorkerAsync()
+        AutoUpdate.RunWorkerAsync()
 
         EqMode = CInt(GetSetting(CurrentPreset, "EqMode", "EqMode", "0"))
         RunTrayToolStripMenuItem.Checked = CBool(GetSetting(Application.ProductName, "Windows", "RunInTray", "False"))

@@ -17,9 +17,9 @@ Public Class CwHelperTests
         Do While starts.Count < 2 AndAlso envelope.Count < 8000 * 60
             CwHelper.cwgen()
             For i = 0 To 4094 Step 2
-                Dim amplitude = Math.Sqrt(CDbl(CwBuffer(i)) ^ 2 + CDbl(CwBuffer(i + 1)) ^ 2)
-                envelope.Add(amplitude)
-                If amplitude > 4000 Then
+                Dim level = Math.Sqrt(CDbl(CwBuffer(i)) ^ 2 + CDbl(CwBuffer(i + 1)) ^ 2)
+                envelope.Add(level)
+                If level > 4000 Then
                     keyedSamples += 1
                     If (CwBuffer(i) >= 0) <> (lastLeft >= 0) Then leftCrossings += 1
                 End If
@@ -34,8 +34,8 @@ Public Class CwHelperTests
         Dim unit = 440.0
         Dim morse As New Text.StringBuilder, runs As New List(Of Integer)
         Dim keyed = False, run = 0
-        For Each amplitude In envelope
-            If (amplitude > 2000) = keyed Then
+        For Each level In envelope
+            If (level > 2000) = keyed Then
                 run += 1
                 Continue For
             End If

@@ -1,0 +1,129 @@
+' The start and the end of the program, presets, memories, the tray and the licence check,
+' through frmMain as the program joins it.
+Public Class StartTests
+    Implements IDisposable
+
+    Public Sub New()
+        FirstRunDone()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DisposeMain()
+    End Sub
+
+    <Fact>
+    Public Sub StartsWithTheDevicesAndTheSoundFlowing()
+        WriteTones(Microphone, 3000, 1000)
+        Dim main = StartMain()
+        Assert.True(main.Visible)
+        Assert.Equal(Speakers, main.OutputDeviceDescription)
+        Assert.Equal(Microphone, main.MicInputDeviceDescription)
+        Assert.True(Pump(Function() main.prgDspIn.Value > 2500))
+        Pump(Function() False, 1500)
+        Assert.InRange(Amplitude(Played(Speakers, 0.5), 1000), 2800, 3200)
+    End Sub
+
+    <Fact>
+    Public Sub LicenceCheckLeavesTheProgramUnlicensed()
+        Dim main = StartMain()
+        Assert.True(Pump(Function() Not main.VerifyThread.IsBusy))
+        Pump(Function() False, 200)
+        Assert.False(LicenseGood)
+        Assert.Contains("Unlicensed", main.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClosingShowsTheNagOnceAndTheNextStartComesBackAsLeft()
+        Dim main = StartMain()
+        MouseUp(main.btnPreset2, MouseButtons.Left)
+        main.Location = New Point(120, 90)
+        Dim nags = Answer("Close")
+        main.Close()
+        Assert.Equal(1, nags())
+        Assert.True(main.IsDisposed)
+        My.MyProject.Forms.frmMain = Nothing
+
+        main = StartMain()
+        Assert.Equal(New Point(120, 90), main.Location)
+        Assert.Equal("Controls2", ControlGroup)
+        Assert.True(main.btnPreset2.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub ChoosingAPresetLoadsIt()
+        SaveSetting(ProductName, "PresetList", "Contest", "Contest")
+        SaveSetting(ProductName & "\Contest", "Controls", "sldEq4", "60")
+        For Each key In {"Output", "RxOutput", "MicInput", "LineInput", "SampleRate", "BufferSize"}
+            SaveSetting(ProductName & "\Contest", "Devices", key, GetSetting(Preset, "Devices", key))
+        Next
+        Dim main = StartMain()
+        Assert.Equal(0, main.sldEq4.Value)
+        main.cmbPresetList.SelectedItem = "Contest"
+        Assert.Equal(ProductName & "\Contest", CurrentPreset)
+        Assert.Equal("Contest", GetSetting(ProductName, "LastPreset", "LastPreset"))
+        Assert.Equal("Contest", main.TrayPreset.SelectedItem)
+        Assert.Equal(60, main.sldEq4.Value)
+        Assert.Equal("6.0 dB", main.lbldb4.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MemoriesKeepTheirOwnSliders()
+        Dim main = StartMain()
+        MouseUp(main.btnPreset3, MouseButtons.Left)
+        Scroll(main.sldEq0, 50)
+        MouseUp(main.btnPreset1, MouseButtons.Left)
+        Assert.Equal(0, main.sldEq0.Value)
+        MouseUp(main.btnPreset3, MouseButtons.Left)
+        Assert.Equal(50, main.sldEq0.Value)
+        Assert.Equal("50", GetSetting(Preset, "Controls3", "sldEq0"))
+
+        MouseUp(main.btnPreset3, MouseButtons.Right)
+        WhenShown(Of frmMemoryName)(Sub(f)
+                                        f.txtName.Text = "Net"
+                                        f.Close()
+                                    End Sub)
+        main.RenameMemoryToolStripMenuItem.PerformClick()
+        Assert.Equal("Net", main.btnPreset3.Text)
+        main.ClearMemoryToolStripMenuItem.PerformClick()
+        Assert.Equal("Memory 3", main.btnPreset3.Text)
+        Assert.Equal(0, main.sldEq0.Value)
+    End Sub
+
+    <Fact>
+    Public Sub NewPresetCopiesTheCurrentOne()
+        Dim main = StartMain()
+        Scroll(main.sldEq9, -30)
+        Answer("OK", Sub(f) f.Controls.OfType(Of TextBox)().First().Text = "Portable")
+        main.LoadToolStripMenuItem.PerformClick()
+        Assert.Equal(ProductName & "\Portable", CurrentPreset)
+        Assert.Contains("Portable", main.cmbPresetList.Items.Cast(Of String)())
+        Assert.Equal("-30", GetSetting(CurrentPreset, "Controls", "sldEq9"))
+        Assert.Equal(-30, main.sldEq9.Value)
+    End Sub
+
+    <Fact>
+    Public Sub ResetToFactoryMakesTheNextStartAFirstRun()
+        Dim main = StartMain()
+        Dim asked = Answer("Yes")
+        Dim told = Answer("OK")
+        main.ResetToFactoryToolStripMenuItem.PerformClick()
+        Assert.Equal(1, asked())
+        Assert.Equal(1, told())
+        Assert.Equal("True", GetSetting(ProductName, "FirstRun", "FirstRun", "True"))
+        Assert.Null(GetAllSettings(ProductName, "PresetList"))
+    End Sub
+
+    <Fact>
+    Public Sub TrayHidesTheWindowAndRestoresIt()
+        Dim main = StartMain()
+        main.RunTrayToolStripMenuItem.PerformClick()
+        Assert.Equal("True", GetSetting(ProductName, "Windows", "RunInTray"))
+        Assert.True(main.NotifyIcon1.Visible)
+        Dim warned = Answer("Okay")
+        main.Close()
+        Assert.False(main.Visible)
+        Assert.False(main.IsDisposed)
+        main.RestoreToolStripMenuItem.PerformClick()
+        Assert.True(main.Visible)
+    End Sub
+End Class
