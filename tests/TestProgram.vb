@@ -4,8 +4,10 @@ Imports System.Threading
 ' Starts frmMain as the program does (its default instance), on settings that a first run and
 ' the choice of the stand-in devices would have left, and drives it by its controls.
 Module TestProgram
-    ' The program's name as its own code reads it (the test runner is the entry assembly).
-    Public ReadOnly ProductName As String = GetType(frmMain).Assembly.GetCustomAttribute(Of AssemblyProductAttribute)().Product
+    ' The program's name as its own code reads it: the entry assembly's, or without one the
+    ' calling assembly's.
+    Public ReadOnly ProductName As String = If(Assembly.GetEntryAssembly() IsNot Nothing, Application.ProductName,
+        GetType(frmMain).Assembly.GetCustomAttribute(Of AssemblyProductAttribute)().Product)
     Public ReadOnly Preset As String = ProductName & "\Default"
     Public ReadOnly SoundFolder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sound")
     Public Const Speakers As String = "Speakers (Stand-in Sound Card)"
@@ -48,6 +50,7 @@ Module TestProgram
         Dim main = My.MyProject.Forms.frmMain
         main.StopLooping()
         main.ClosePorts()
+        main.NotifyIcon1.Dispose()
         main.Dispose()
         My.MyProject.Forms.frmMain = Nothing
         Pump(Function() False, 100)
