@@ -120,6 +120,8 @@ Partial Public Class frmMain
         txtNotchFreq.Text = GetSetting(CurrentPreset, ControlGroup, jName & txtNotchFreq.Name, "1000")
         cmbNotchWidth.SelectedItem = GetSetting(CurrentPreset, ControlGroup, jName & cmbNotchWidth.Name, "30 Hz")
         SetEqGroupText()
+        ShowSwitches()
+        SetDspVariables()
         SetEqTemplate()
     End Sub
 

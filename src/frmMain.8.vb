@@ -62,8 +62,9 @@ Partial Public Class frmMain
         SetCompressorCaption()
         LoadSlider(sldNoiseGateLevel, sldNoiseGateLevel.Name, 0)
         SetGateLevelLabel()
-        LoadSlider(sldNoiseGateDelay, sldNoiseGateDelay.Name, 1)
+        LoadSlider(sldNoiseGateDelay, sldNoiseGateDelay.Name, 200)
         lblNoiseGateDelay.Text = CStr(sldNoiseGateDelay.Value * 10)
+        If NoisegateTimer IsNot Nothing Then NoisegateTimer.Interval = sldNoiseGateDelay.Value * 10
         For Each button In {btnPreset1, btnPreset2, btnPreset3, btnPreset4}
             button.Text = GetSetting(CurrentPreset, "QuickMem", "QuickMem" & button.Tag, "Memory " & button.Tag)
             button.Checked = (ControlGroup = MemorySection(button.Tag))

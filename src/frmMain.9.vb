@@ -202,7 +202,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
         Dim lines = CType(e.Result, String())
-        If New Version(lines(0).Trim) > New Version(Application.ProductVersion) Then
+        If New Version(lines(0).Trim) > GetType(frmMain).Assembly.GetName().Version Then
             NewVersion = lines(0).Trim
             NewVersionUrl = lines(1).Trim
             NewVersionToolStripMenuItem.Visible = True
