@@ -9,7 +9,9 @@ Module TestProgram
     Public ReadOnly ProductName As String = If(Assembly.GetEntryAssembly() IsNot Nothing, Application.ProductName,
         GetType(frmMain).Assembly.GetCustomAttribute(Of AssemblyProductAttribute)().Product)
     Public ReadOnly Preset As String = ProductName & "\Default"
-    Public ReadOnly SoundFolder As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "sound")
+    ' The stand-in devices' WAV files, beside the tests.
+    Public ReadOnly TestsFolder As String = IO.Path.GetDirectoryName(GetType(TestProgram).Assembly.Location)
+    Public ReadOnly SoundFolder As String = UseSoundFolder(IO.Path.Combine(TestsFolder, "sound"))
     Public Const Speakers As String = "Speakers (Stand-in Sound Card)"
     Public Const Microphone As String = "Microphone (Stand-in Sound Card)"
 
@@ -36,6 +38,11 @@ Module TestProgram
         SaveSetting(Preset, "Devices", "BufferSize", "16")
         SaveSetting(Preset, "SerialPort", "chkDisableComm", "True")
     End Sub
+
+    Private Function UseSoundFolder(ByVal folder As String) As String
+        Environment.SetEnvironmentVariable("EQ_SOUND_FOLDER", folder)
+        Return folder
+    End Function
 
     Function StartMain() As frmMain
         Dim main = My.MyProject.Forms.frmMain

@@ -14,6 +14,7 @@ Module HrdStandIn
 
     Sub Main()
         Dim listener As New TcpListener(IPAddress.Loopback, 7809)
+        listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         listener.Start()
         Console.WriteLine("HRD stand-in listening on 127.0.0.1:7809")
         While True
