@@ -185,4 +185,52 @@ Public Class WindowTests
         main.CheckForUpdateToolStripMenuItem.PerformClick()
         Assert.True(Pump(Function() upToDate() = 1))
     End Sub
+
+    <Fact>
+    Public Sub AudioGraphPlotsTheOutput()
+        WriteTones(Microphone, 3000, 1000)
+        Dim main = StartMain()
+        main.AudioGraphToolStripMenuItem.PerformClick()
+        Assert.True(GraphShowing)
+        Dim graph = My.MyProject.Forms.frmGraph
+        Pump(Function() False, 1000)
+        Dim plot = CType(graph.PictureBox1.Image, Bitmap)
+        Dim white = Enumerable.Range(50, 271).Count(Function(x) Enumerable.Range(0, 328).Any(Function(y) plot.GetPixel(x, y).ToArgb() = Color.White.ToArgb()))
+        Assert.True(white > 200)
+        graph.Close()
+        Assert.False(GraphShowing)
+    End Sub
+
+    <Fact>
+    Public Sub SoundCardLevelsAreKept()
+        Dim main = StartMain()
+        main.SetLevelsToolStripMenuItem.PerformClick()
+        Dim levels = My.MyProject.Forms.frmSound
+        Scroll(levels.sldMaster, 40)
+        levels.Close()
+        Assert.StartsWith("40,", GetSetting(Preset, "Devices", "SoundCardLevels"))
+        main.SetLevelsToolStripMenuItem.PerformClick()
+        Assert.Equal(40, My.MyProject.Forms.frmSound.sldMaster.Value)
+    End Sub
+
+    <Fact>
+    Public Sub VirtualCableGetsTheStreamAndItsLevels()
+        Const Cable As String = "Line 1 (Virtual Audio Cable)"
+        WriteTones(Microphone, 2000, 1000)
+        SaveSetting(Preset, "Devices", "VACdevice", Cable)
+        SaveSetting(Preset, "Devices", "VacInOut", "0")
+        SaveSetting(Preset, "Controls", "sldEq4", "-120")
+        Dim main = StartMain()
+        Assert.True(main.mnuVACLevels.Enabled)
+        Pump(Function() False, 1500)
+        Assert.InRange(Amplitude(Played(Cable, 0.5), 1000), 1800, 2200)
+        Assert.True(Amplitude(Played(Speakers, 0.5), 1000) < 1200)
+
+        frmMain.VACMixer.SetGenericVolume(1024, 31, 30, 30)
+        WhenShown(Of frmVacLevels)(Sub(f)
+                                       Assert.Equal(30, f.sldWave.Value)
+                                       f.Close()
+                                   End Sub)
+        main.mnuVACLevels.PerformClick()
+    End Sub
 End Class
