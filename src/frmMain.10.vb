@@ -29,7 +29,8 @@ Partial Public Class frmMain
                 AddHandler CatPort.PinChanged, AddressOf CatPort_PinChanged
                 PinChangedAttatched = True
                 CatIsPolling = True
-                PollCatPortThread = New Thread(AddressOf PollCatPort) With {.IsBackground = True}
+                PollCatPortThread = New Thread(AddressOf PollCatPort) With {.IsBackground = True,
+                    .Priority = CType(CInt(GetSetting(CurrentPreset, "SerialPort", "cmbCATPriority", "2")), ThreadPriority)}
                 PollCatPortThread.Start()
             End If
         End If
@@ -180,7 +181,9 @@ Partial Public Class frmMain
     Private Sub SenseLines()
         Try
             Dim tx = LineUp(PttPort, SignalFromRadio) OrElse (UseSecondPort AndAlso LineUp(SignalPort, SecondSignalFrom))
-            If PinChangedAttatched Then tx = tx OrElse LineUp(CatPort, CatSignalFrom)
+            ' The CAT program's RTS and DTR reach this end of the pair as CTS and DSR.
+            Dim catSignal = CatSignalFrom.Replace("RTS", "CTS").Replace("DTR", "DSR") & If(CBool(GetSetting(CurrentPreset, "SerialPort", "ListenDtr", "False")), " DSR", "")
+            If PinChangedAttatched Then tx = tx OrElse LineUp(CatPort, catSignal)
             If tx <> _lastTX Then BeginInvoke(New Action(Of Boolean)(AddressOf RadioTransmits), tx)
             _lastTX = tx
         Catch ex As Exception
@@ -211,17 +214,27 @@ Partial Public Class frmMain
         End While
     End Sub
 
-    ' Relays the external CAT program's commands to the radio and the radio's answers back.
+    ' Relays the external CAT program's commands to the radio and the radio's answers back; a
+    ' keying command of the CAT program's radio switches the processing as the lines do.
     Private Sub PollCatPort()
+        Dim latin = System.Text.Encoding.GetEncoding(28591)
         While CatIsPolling
             Thread.Sleep(CatWaitTime)
             Try
                 SyncLock SerialPortLock
                     If CatPort.IsOpen AndAlso CatPort.BytesToRead > 0 AndAlso PttPort.IsOpen Then
-                        Dim request = CatPort.ReadExisting()
-                        PttPort.Write(request)
+                        Dim request(CatPort.BytesToRead - 1) As Byte
+                        CatPort.Read(request, 0, request.Length)
+                        PttPort.Write(request, 0, request.Length)
                         Thread.Sleep(CatWaitTime)
-                        CatPort.Write(PttPort.ReadExisting())
+                        Dim answer(PttPort.BytesToRead - 1) As Byte
+                        PttPort.Read(answer, 0, answer.Length)
+                        CatPort.Write(answer, 0, answer.Length)
+                        Dim text = latin.GetString(request)
+                        Dim byCommand = Not (CatSignalFrom.Contains("RTS") OrElse CatSignalFrom.Contains("DTR"))
+                        For Each tx In If(byCommand, {True, False}, {})
+                            If text.Contains(latin.GetString(CatKeyCommand(CatSignalFrom, IcomCatCivAddress, tx))) Then BeginInvoke(New Action(Of Boolean)(AddressOf RadioTransmits), tx)
+                        Next
                     End If
                 End SyncLock
             Catch ex As Exception

@@ -105,8 +105,12 @@ Namespace Microsoft.DirectX.DirectSound
         End Sub
     End Module
 
-    Public Class DevicesCollection
-        Private ReadOnly items As DeviceInformation() = List(Playback, 1)
+    ''' <summary>The devices of one kind; index 0 is the primary driver.</summary>
+    Public MustInherit Class DeviceList
+        Private ReadOnly items As DeviceInformation()
+        Protected Sub New(ByVal items As DeviceInformation())
+            Me.items = items
+        End Sub
         Public ReadOnly Property Count As Integer
             Get
                 Return items.Length
@@ -119,18 +123,18 @@ Namespace Microsoft.DirectX.DirectSound
         End Property
     End Class
 
+    Public Class DevicesCollection
+        Inherits DeviceList
+        Public Sub New()
+            MyBase.New(List(Playback, 1))
+        End Sub
+    End Class
+
     Public Class CaptureDevicesCollection
-        Private ReadOnly items As DeviceInformation() = List(Recording, 2)
-        Public ReadOnly Property Count As Integer
-            Get
-                Return items.Length
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(ByVal index As Integer) As DeviceInformation
-            Get
-                Return items(index)
-            End Get
-        End Property
+        Inherits DeviceList
+        Public Sub New()
+            MyBase.New(List(Recording, 2))
+        End Sub
     End Class
 
     Public Class Device
