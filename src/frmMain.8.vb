@@ -132,7 +132,8 @@ Partial Public Class frmMain
         SetStatusBarMenus()
         InitiateControls()
         Restart()
-        SetDspVariables()
+        OpenPorts()
+        If EqMode = 0 Or EqMode = 2 Then SetEqTx() Else SetEqRx()
         CwHelper.InitCw(True)
     End Sub
 
