@@ -43,7 +43,6 @@ Partial Public Class frmMain
         SetEvents()
         StartLooping()
         InitiateControls()
-        SetDspVariables()
         OpenPorts()
         If EqMode = 0 Or EqMode = 2 Then SetEqTx() Else SetEqRx()
         NotifyIcon1.Visible = RunTrayToolStripMenuItem.Checked
@@ -177,7 +176,6 @@ Partial Public Class frmMain
         ControlGroup = MemorySection(sender.Tag)
         SaveSetting(CurrentPreset, "QuickMem", "ControlGroup", ControlGroup)
         InitiateControls()
-        SetDspVariables()
         CalcFilter()
         SetCompressor()
     End Sub
@@ -199,7 +197,6 @@ Partial Public Class frmMain
         Catch ex As ArgumentException
         End Try
         InitiateControls()
-        SetDspVariables()
         CalcFilter()
     End Sub
 
