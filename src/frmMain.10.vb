@@ -102,7 +102,15 @@ Partial Public Class frmMain
             Thread.Sleep(PttHang)
             KeyRadio(False)
         End If
-        If EqMode = 0 Or EqMode = 2 Or (EqMode = 1 And tx) Then SetEqTx() Else SetEqRx()
+        SwitchEq(EqMode = 0 Or EqMode = 2 Or (EqMode = 1 And tx))
+    End Sub
+
+    ' The processing to transmit or to receive. SetEqTx leaves the transmit output muted in
+    ' Tx / Rx, where keying opens it.
+    Private Sub SwitchEq(ByVal tx As Boolean)
+        If Not tx Then SetEqRx() : Exit Sub
+        SetEqTx()
+        If EqMode = 1 AndAlso dsb IsNot Nothing Then dsb.Volume = 0
     End Sub
 
     Private Sub KeyRadio(ByVal tx As Boolean)
@@ -202,7 +210,7 @@ Partial Public Class frmMain
         If UseCatKeying AndAlso PinChangedAttatched Then
             KeyRadio(tx)
         End If
-        If EqMode = 1 Then If tx Then SetEqTx() Else SetEqRx()
+        If EqMode = 1 Then SwitchEq(tx)
     End Sub
 
     ' Every polling time: the space bar flag keys the radio, and the lines are read.

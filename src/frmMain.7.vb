@@ -91,7 +91,7 @@ Partial Public Class frmMain
         StopLooping()
         If Not CreateDevices() OrElse Not SetEvents() Then Return False
         StartLooping()
-        If EqInTx Then SetEqTx() Else SetEqRx()
+        SwitchEq(EqInTx)
         Return True
     End Function
 

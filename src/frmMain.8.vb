@@ -171,8 +171,10 @@ Partial Public Class frmMain
         If e.Button = MouseButtons.Right Then
             memoryTag = CStr(sender.Tag)
             ContextMemoryMenu.Show(sender, e.Location)
-            Exit Sub
         End If
+    End Sub
+
+    Private Sub btnPreset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPreset1.Click, btnPreset2.Click, btnPreset3.Click, btnPreset4.Click
         ControlGroup = MemorySection(sender.Tag)
         SaveSetting(CurrentPreset, "QuickMem", "ControlGroup", ControlGroup)
         InitiateControls()

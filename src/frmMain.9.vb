@@ -13,17 +13,19 @@ Partial Public Class frmMain
         If EqMode = 0 Or EqMode = 2 Then SetEqTx() Else SetEqRx()
     End Sub
 
-    ' The chosen mode checked and named, and the small space bar shown in its mode when asked for.
+    ' The chosen mode checked and named, and the small space bar shown in Tx Only and Tx / Rx when
+    ' asked for; otherwise hidden, since under Mono a window that the Settings dialog disables
+    ' ignores Close.
     Private Sub ShowMode()
         Dim items = {StatusXmitOnly, StatusSpaceBar, StatusNoiseGate, StatusReceiveOnly}
         For Each item In items
             item.Checked = (CInt(item.Tag) = EqMode)
         Next
         ModeStatus.Text = "Mode - " & items(EqMode).Text.Trim & "  ]"
-        If EqMode = 1 AndAlso CBool(GetSetting(CurrentPreset, "Misc", "chkDisplaySmallSpaceBar", "False")) Then
+        If EqMode <= 1 AndAlso CBool(GetSetting(CurrentPreset, "Misc", "chkDisplaySmallSpaceBar", "False")) Then
             frmSmallSpaceBar.Show()
         ElseIf frmSmallSpaceBar IsNot Nothing AndAlso frmSmallSpaceBar.IsHandleCreated Then
-            frmSmallSpaceBar.Close()
+            frmSmallSpaceBar.Hide()
         End If
     End Sub
 

@@ -145,6 +145,36 @@ Public Class KeyingTests
     End Sub
 
     <Fact>
+    Public Sub SmallWindowKeysInTxOnlyAndTxRx()
+        SaveSetting(Preset, "Misc", "chkDisplaySmallSpaceBar", "True")
+        Dim main = StartMain()
+        For Each mode In {main.StatusXmitOnly, main.StatusSpaceBar}
+            mode.PerformClick()
+            Dim small = My.MyProject.Forms.frmSmallSpaceBar
+            Assert.True(Pump(Function() small.Visible))
+            Hrd.Mark()
+            small.Button1.PerformClick()
+            Assert.True(Pump(Function() Said("TX transmit") = 1))
+            small.Button1.PerformClick()
+            Assert.True(Pump(Function() Said("TX receive") = 1))
+        Next
+        main.StatusNoiseGate.PerformClick()
+        Assert.False(My.MyProject.Forms.frmSmallSpaceBar.Visible)
+
+        ' Unticked in the Settings dialog, it goes at Apply.
+        main.StatusXmitOnly.PerformClick()
+        Dim shownAfterApply As Boolean = True
+        WhenShown(Of frmSettings)(Sub(f)
+                                      f.chkDisplaySmallSpaceBar.Checked = False
+                                      f.cmdApply.PerformClick()
+                                      shownAfterApply = My.MyProject.Forms.frmSmallSpaceBar.Visible
+                                      f.Close()
+                                  End Sub)
+        main.MiscToolStripMenuItem.PerformClick()
+        Assert.False(shownAfterApply)
+    End Sub
+
+    <Fact>
     Public Sub SettingsSurviveApplyAndRestartAndCancelRollsBack()
         StartMain()
         Dim settings = My.MyProject.Forms.frmSettings

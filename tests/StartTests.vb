@@ -35,7 +35,7 @@ Public Class StartTests
     <Fact>
     Public Sub ClosingShowsTheNagOnceAndTheNextStartComesBackAsLeft()
         Dim main = StartMain()
-        MouseUp(main.btnPreset2, MouseButtons.Left)
+        main.btnPreset2.PerformClick()
         main.Location = New Point(120, 90)
         Dim nags = Answer("Close")
         main.Close()
@@ -69,11 +69,14 @@ Public Class StartTests
     <Fact>
     Public Sub MemoriesKeepTheirOwnSliders()
         Dim main = StartMain()
-        MouseUp(main.btnPreset3, MouseButtons.Left)
+        main.btnPreset3.PerformClick()
         Scroll(main.sldEq0, 50)
-        MouseUp(main.btnPreset1, MouseButtons.Left)
+        main.btnPreset1.PerformClick()
         Assert.Equal(0, main.sldEq0.Value)
-        MouseUp(main.btnPreset3, MouseButtons.Left)
+        ' Chosen from the keyboard.
+        main.btnPreset3.Focus()
+        Raise(main.btnPreset3, "OnKeyDown", New KeyEventArgs(Keys.Space))
+        Raise(main.btnPreset3, "OnKeyUp", New KeyEventArgs(Keys.Space))
         Assert.Equal(50, main.sldEq0.Value)
         Assert.Equal("50", GetSetting(Preset, "Controls3", "sldEq0"))
 

@@ -51,11 +51,12 @@ Module TestProgram
         Return main
     End Function
 
-    ' Ends the window, and those it opened, without its closing questions.
+    ' Ends the window, and those it opened (a closed Settings dialog too), without its closing questions.
     Sub DisposeMain()
         For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(o) Not TypeOf o Is frmMain).ToArray()
             f.Dispose()
         Next
+        My.MyProject.Forms.m_frmSettings?.Dispose()
         If My.MyProject.Forms.m_frmMain Is Nothing Then Exit Sub
         Dim main = My.MyProject.Forms.frmMain
         main.StopLooping()
