@@ -87,7 +87,8 @@ Partial Public Class frmMain
 #Region "Keying"
     ''' <summary>
     ''' Keys (True) or unkeys the radio by the chosen signal, waits PttDelay before the transmit
-    ''' audio (or PttHang before unkeying), then switches the processing as the mode says.
+    ''' audio (or PttHang before unkeying), then in Tx / Rx switches the processing; the other
+    ''' modes keep theirs.
     ''' </summary>
     Public Sub SetXcvrTxRx(ByVal tx As Boolean)
         If InvokeRequired Then
@@ -102,7 +103,7 @@ Partial Public Class frmMain
             Thread.Sleep(PttHang)
             KeyRadio(False)
         End If
-        SwitchEq(EqMode = 0 Or EqMode = 2 Or (EqMode = 1 And tx))
+        If EqMode = 1 Then SwitchEq(tx)
     End Sub
 
     ' The processing to transmit or to receive. SetEqTx leaves the transmit output muted in

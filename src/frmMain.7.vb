@@ -42,7 +42,7 @@ Partial Public Class frmMain
 
                     Dim at = WritePtr * CAPTURESIZE
                     If transmit Then
-                        If Not MuteOutputDevice Then dsb.Write(at, outbuffer, LockFlag.None)
+                        dsb.Write(at, If(MuteOutputDevice, New Short(outbuffer.Length - 1) {}, outbuffer), LockFlag.None)
                         If VACdsb IsNot Nothing Then VACdsb.Write(at, If(VacInOut = 0, inbuffer, outbuffer), LockFlag.None)
                     Else
                         RXdsb.Write(at, outbuffer, LockFlag.None)
@@ -89,6 +89,7 @@ Partial Public Class frmMain
     ''' </summary>
     Public Function Restart() As Boolean
         StopLooping()
+        GetThreadVars()
         If Not CreateDevices() OrElse Not SetEvents() Then Return False
         StartLooping()
         SwitchEq(EqInTx)

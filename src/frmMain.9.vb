@@ -77,8 +77,7 @@ Partial Public Class frmMain
         CalcFilter()
     End Sub
 
-    Private Sub cmbNotchWidth_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbNotchWidth.SelectedIndexChanged
-        If Not cmbNotchWidth.Focused Then Exit Sub
+    Private Sub cmbNotchWidth_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cmbNotchWidth.SelectionChangeCommitted
         SaveControl(cmbNotchWidth, cmbNotchWidth.SelectedItem)
         CalcFilter()
     End Sub

@@ -64,6 +64,7 @@ Partial Public Class frmSettings
         Dirty = False
         CwDirty = False
         frmMain.SetEffects()
+        SetDspVariables()
     End Sub
 
     Private Sub cmdApply_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdApply.Click

@@ -232,7 +232,8 @@ Module modDSP
             AgcGain = If(target < AgcGain, target, AgcGain + (target - AgcGain) * 0.1)
             nspdbMpy1(AgcGain, x, Frames)
         End If
-        If transmit AndAlso NoiseGateLevel > 0 AndAlso Not NoiseGateOn Then Array.Clear(x, 0, Frames)
+        ' A closed gate silences the block, unless the block itself opens it.
+        If transmit AndAlso NoiseGateLevel > 0 AndAlso Not NoiseGateOn AndAlso NoiseGatePeak <= NoiseGateLevel Then Array.Clear(x, 0, Frames)
 
         For i = 0 To Frames - 1
             samples(2 * i) = x(i)

@@ -90,17 +90,19 @@ Public Class EqualizerTests
     End Sub
 
     <Fact>
-    Public Sub ClosedNoiseGateSilencesTheTransmitOutput()
+    Public Sub ClosedNoiseGateSilencesTheQuietTransmitOutput()
         Setting("sldNoiseGateLevel", 20)
         Assert.Equal(200.0, NoiseGateLevel)
-        Assert.True(OutputLevel(1000) < -100)
-        Assert.InRange(NoiseGatePeak, 990, 1000)
-        NoiseGateOn = True
+        ' A block above the level passes before the gate has opened.
         Assert.InRange(OutputLevel(1000), -1, 1)
+        Assert.InRange(NoiseGatePeak, 990, 1000)
+        Assert.True(OutputLevel(1000, 100) < -100)
+        NoiseGateOn = True
+        Assert.InRange(OutputLevel(1000, 100), -21, -19)
         frmMain.EqInTx = False
         NoiseGateOn = False
         Apply()
-        Assert.InRange(OutputLevel(1000), -1, 1)
+        Assert.InRange(OutputLevel(1000, 100), -21, -19)
     End Sub
 
     <Fact>

@@ -191,9 +191,12 @@ Public Class KeyingTests
 
         Scroll(settings.sldSpeed, 12)
         settings.chkTunePulse.Checked = False
+        Scroll(settings.sldInputGate, 50)
+        Assert.Equal(50, InputGateLevel)
         settings.cmdCancel.PerformClick()
         Assert.Equal("30", GetSetting(Preset, "Cw", "sldSpeed"))
         Assert.Equal("True", GetSetting(Preset, "Cw", "chkTunePulse"))
+        Assert.Equal(0, InputGateLevel)
 
         DisposeMain()
         StartMain()

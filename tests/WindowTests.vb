@@ -70,10 +70,13 @@ Public Class WindowTests
     Public Sub NoiseGateKeysTheRadioWhileItIsOpen()
         WriteTones(Microphone, 500, 1000)
         SaveSetting(Preset, "Controls", "sldNoiseGateLevel", "10")
+        SaveSetting(Preset, "Controls", "sldNoiseGateDelay", "1")
         SaveSetting(Preset, "EqMode", "EqMode", "2")
         Dim main = StartMain()
         Assert.True(Pump(Function() RadioInTx))
-        Assert.True(NoiseGateOn)
+        ' Even a gate that closes within a block passes the loud blocks whole.
+        Pump(Function() False, 700)
+        Assert.InRange(Amplitude(Played(Speakers, 0.3), 1000), 450, 550)
         Scroll(main.sldNoiseGateLevel, 100)
         Assert.Equal("100", main.lblNoiseGateLevel.Text)
         Assert.True(Pump(Function() Not RadioInTx, 4000))
@@ -111,8 +114,12 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub NotchFrequencyOutsideThePassBandIsRefused()
+    Public Sub NotchSettingsAreSavedAndAFrequencyOutsideThePassBandIsRefused()
         Dim main = StartMain()
+        Assert.Equal("", GetSetting(Preset, "Controls", "cmbNotchWidth"))
+        main.cmbNotchWidth.SelectedItem = "50 Hz"
+        Raise(main.cmbNotchWidth, "OnSelectionChangeCommitted", EventArgs.Empty)
+        Assert.Equal("50 Hz", GetSetting(Preset, "Controls", "cmbNotchWidth"))
         Scroll(main.sldNotchDepth, 60)
         Assert.Equal("6 dB", main.lblNotchDepth.Text)
         main.txtNotchFreq.Text = "1400"
@@ -232,8 +239,20 @@ Public Class WindowTests
         frmMain.VACMixer.SetGenericVolume(1024, 31, 30, 30)
         WhenShown(Of frmVacLevels)(Sub(f)
                                        Assert.Equal(30, f.sldWave.Value)
+                                       f.chkDisableAudioStream.Checked = True
                                        f.Close()
                                    End Sub)
         main.mnuVACLevels.PerformClick()
+        Pump(Function() False, 1000)
+        Assert.True(Amplitude(Played(Speakers, 0.5), 1000) < 5)
+
+        ' Post: the cable gets the processed stream, as soon as Sound Devices is left with Okay.
+        WhenShown(Of frmSoundDevices)(Sub(f)
+                                          f.btnPostVac.Checked = True
+                                          f.cmdOkay.PerformClick()
+                                      End Sub)
+        main.SetDevicesToolStripMenuItem.PerformClick()
+        Pump(Function() False, 1500)
+        Assert.True(Amplitude(Played(Cable, 0.5), 1000) < 1200)
     End Sub
 End Class
