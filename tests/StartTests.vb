@@ -30,6 +30,30 @@ Public Class StartTests
         Pump(Function() False, 200)
         Assert.False(LicenseGood)
         Assert.Contains("Unlicensed", main.Text)
+
+        ' The licence manager: empty fields are refused by the window, a login by the server,
+        ' also when the window connects on opening with the remembered login.
+        Dim manager = My.MyProject.Forms.frmLicenseManager
+        manager.Show()
+        Assert.Contains("Refresh List", manager.Label3.Text)
+        Dim told = Answer("OK")
+        manager.cmdConnect.PerformClick()
+        Assert.Equal(1, told())
+        manager.txtEmail.Text = "ham@example.org"
+        manager.txtPassword.Text = "secret"
+        Raise(manager.txtPassword, "OnLeave", EventArgs.Empty)
+        told = Answer("OK")
+        manager.cmdConnect.PerformClick()
+        Assert.Equal(1, told())
+        Assert.Equal("Unable to Connect to License Server", manager.lblLicenseStatus.Text)
+        manager.Close()
+        told = Answer("OK")
+        My.MyProject.Forms.frmLicenseManager.Show()
+        Assert.True(Pump(Function() told() = 1))
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Assert.False(LicenseGood)
+        Assert.Contains("Unlicensed", main.Text)
     End Sub
 
     <Fact>
@@ -122,8 +146,10 @@ Public Class StartTests
         main.RunTrayToolStripMenuItem.PerformClick()
         Assert.Equal("True", GetSetting(ProductName, "Windows", "RunInTray"))
         Assert.True(main.NotifyIcon1.Visible)
-        Dim warned = Answer("Okay")
+        Dim warning = ""
+        Dim warned = Answer("Okay", Sub(f) warning = CType(f, frmTrayWarning).Label1.Text)
         main.Close()
+        Assert.Contains("Restore", warning)
         Assert.False(main.Visible)
         Assert.False(main.IsDisposed)
         main.RestoreToolStripMenuItem.PerformClick()
