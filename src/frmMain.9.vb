@@ -77,7 +77,7 @@ Partial Public Class frmMain
         CalcFilter()
     End Sub
 
-    Private Sub cmbNotchWidth_SelectionChangeCommitted(ByVal sender As Object, ByVal e As EventArgs) Handles cmbNotchWidth.SelectionChangeCommitted
+    Private Sub cmbNotchWidth_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbNotchWidth.SelectedIndexChanged
         SaveControl(cmbNotchWidth, cmbNotchWidth.SelectedItem)
         CalcFilter()
     End Sub

@@ -116,9 +116,7 @@ Public Class WindowTests
     <Fact>
     Public Sub NotchSettingsAreSavedAndAFrequencyOutsideThePassBandIsRefused()
         Dim main = StartMain()
-        Assert.Equal("", GetSetting(Preset, "Controls", "cmbNotchWidth"))
         main.cmbNotchWidth.SelectedItem = "50 Hz"
-        Raise(main.cmbNotchWidth, "OnSelectionChangeCommitted", EventArgs.Empty)
         Assert.Equal("50 Hz", GetSetting(Preset, "Controls", "cmbNotchWidth"))
         Scroll(main.sldNotchDepth, 60)
         Assert.Equal("6 dB", main.lblNotchDepth.Text)
