@@ -226,15 +226,8 @@ Public Class frmLicenseManager
         Me.Close()
     End Sub
 
-    Private Sub cmdAddComputer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddComputer.Click
-        Dim conn As New OleDb.OleDbConnection
-        conn.ConnectionString = GetConnectionString()
-        If conn.ConnectionString = "" Then Exit Sub
-        Dim email As String = txtEmail.Text.Trim
-        Cursor.Current = Cursors.WaitCursor
-
-        Dim strMachineID As String = MachineId.GetMachineId 'Generate unique machine ID
-        Dim MachineIDMD5 As String
+    ' The licence key of a machine, as registering it stores it and the start checks it.
+    Friend Shared Function MachineKey(ByVal strMachineID As String) As String
         Dim strKey As String = Application.ProductName & strMachineID
 
         Dim bytKey() As Byte = System.Text.Encoding.ASCII.GetBytes(strKey)
@@ -244,7 +237,18 @@ Public Class frmLicenseManager
         For i As Integer = 0 To bytHash.Length - 1
             sb.Append(bytHash(i).ToString("X2"))
         Next i
-        MachineIDMD5 = sb.ToString.Substring(0, 20)
+        Return sb.ToString.Substring(0, 20)
+    End Function
+
+    Private Sub cmdAddComputer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddComputer.Click
+        Dim conn As New OleDb.OleDbConnection
+        conn.ConnectionString = GetConnectionString()
+        If conn.ConnectionString = "" Then Exit Sub
+        Dim email As String = txtEmail.Text.Trim
+        Cursor.Current = Cursors.WaitCursor
+
+        Dim strMachineID As String = MachineId.GetMachineId 'Generate unique machine ID
+        Dim MachineIDMD5 As String = MachineKey(strMachineID)
         Dim ComputerName As String = My.Computer.Name
         Dim srvccommment As String = "Not Available"
         Try

@@ -322,7 +322,7 @@ Partial Public Class frmMain
 
     ' Each second: the countdown on StatusClock, and the identifier sent when the mode says so.
     Private Sub IdTick()
-        If CwKeyMode = 4 OrElse CommPortDisabled Then
+        If Not CanSendId() Then
             StatusClock.Text = "ID Off"
             Exit Sub
         End If

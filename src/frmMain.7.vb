@@ -101,7 +101,7 @@ Partial Public Class frmMain
     ''' captions and into the processing.
     ''' </summary>
     Public Sub SetEqSliders()
-        Dim jName = If(EqInTx, "", "Rx")
+        Dim jName = Prefix()
         Dim bands() As TrackBar = {sldEq0, sldEq1, sldEq2, sldEq3, sldEq4, sldEq5, sldEq6, sldEq7, sldEq8, sldEq9}
         For Each slider In bands
             LoadSlider(slider, jName & slider.Name, 0)

@@ -1,5 +1,3 @@
-Imports System.Security.Cryptography
-Imports System.Text
 Imports Microsoft.Win32
 
 ' The start and the end, presets, memories, the tray and the licence check.
@@ -240,18 +238,13 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Licence"
-    ' The key of this machine, as frmLicenseManager makes it when it registers the computer.
+    ' The key of this machine, checked against the one that registering it stored.
     Private Sub VerifyThread_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles VerifyThread.DoWork
         Dim stored = GetSetting(Application.ProductName, "License", "License", "")
         e.Result = False
         If stored = "" Then Exit Sub
         Try
-            Dim bytHash() As Byte = New MD5CryptoServiceProvider().ComputeHash(Encoding.ASCII.GetBytes(Application.ProductName & MachineId.GetMachineId))
-            Dim sb As New StringBuilder(bytHash.Length)
-            For i As Integer = 0 To bytHash.Length - 1
-                sb.Append(bytHash(i).ToString("X2"))
-            Next i
-            e.Result = (sb.ToString.Substring(0, 20) = stored)
+            e.Result = (frmLicenseManager.MachineKey(MachineId.GetMachineId) = stored)
         Catch ex As Exception
         End Try
     End Sub

@@ -50,9 +50,8 @@ Partial Public Class frmMain
 #End Region
 
 #Region "Equalizer controls"
-    ' The receive values are kept under "Rx" names.
     Private Sub SaveControl(ByVal control As Control, ByVal value As Object)
-        SaveSetting(CurrentPreset, ControlGroup, If(EqInTx, "", "Rx") & control.Name, CStr(value))
+        SaveSetting(CurrentPreset, ControlGroup, Prefix() & control.Name, CStr(value))
     End Sub
 
     Private Sub SetCompressorCaption()
@@ -90,7 +89,7 @@ Partial Public Class frmMain
             CalcFilter()
         Else
             MsgBox("The notch frequency must lie between " & sldHighPass.Value & " and " & sldLowPass.Value & " Hz.", MsgBoxStyle.Information, Application.ProductName)
-            txtNotchFreq.Text = GetSetting(CurrentPreset, ControlGroup, If(EqInTx, "", "Rx") & txtNotchFreq.Name, "1000")
+            txtNotchFreq.Text = GetSetting(CurrentPreset, ControlGroup, Prefix() & txtNotchFreq.Name, "1000")
         End If
     End Sub
 
@@ -108,8 +107,7 @@ Partial Public Class frmMain
 
     ' NR, Notch and AGC: each click flips the switch of the transmit or receive settings.
     Private Sub StatusSwitch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles StatusNR.Click, StatusNotch.Click, StatusAGC.Click
-        Dim key = If(EqInTx, "", "Rx") & sender.Name
-        SaveSetting(CurrentPreset, ControlGroup, key, CStr(Not CBool(GetSetting(CurrentPreset, ControlGroup, key, "False"))))
+        SaveSetting(CurrentPreset, ControlGroup, Prefix() & sender.Name, CStr(Not Switch(sender.Name)))
         ShowSwitches()
         SetDspVariables()
         CalcFilter()
@@ -117,8 +115,7 @@ Partial Public Class frmMain
 
     Private Sub ShowSwitches()
         For Each label In {StatusNR, StatusNotch, StatusAGC}
-            Dim isOn = CBool(GetSetting(CurrentPreset, ControlGroup, If(EqInTx, "", "Rx") & label.Name, "False"))
-            label.BackColor = If(isOn, Color.LimeGreen, SystemColors.Control)
+            label.BackColor = If(Switch(label.Name), Color.LimeGreen, SystemColors.Control)
         Next
     End Sub
 

@@ -16,10 +16,7 @@ Partial Public Class frmSettings
         Dim Count As Integer
         Dim gSettings As String() = {"Cw Identifier", "Serial Port", "Cat Port", "Effects", "Misc"}
 
-        OriginalSerialPortSettings = GetAllSettings(CurrentPreset, "SerialPort")
-        OriginalCwIdentiferSettings = GetAllSettings(CurrentPreset, "CW")
-        OriginalReverbSettings = GetAllSettings(CurrentPreset, "Reverb")
-        OriginalMiscSettings = GetAllSettings(CurrentPreset, "Misc")
+        KeepOriginals()
 
         ' Snapshot of each section is taken before the error handler is installed, so a failure in
         ' these reads is not caught by ErrorHandler below.

@@ -171,8 +171,8 @@ Partial Public Class frmSettings
             End If
         End Try
 
-        ' SaveSetting keys are stored in the registry, whose value names ignore case, so this
-        ' matches the "OtherCatCivAddress" key read when the signal changes.
+        ' The same name as the "OtherCatCivAddress" key read when the signal changes: Mono's
+        ' registry value names keep their case.
         SaveSetting(CurrentPreset, "SerialPort", "OtherCatCivAddress", sender.text.toupper)
     End Sub
 

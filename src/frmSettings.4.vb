@@ -21,8 +21,7 @@ Partial Public Class frmSettings
     Private Sub CheckBoxEcho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxEcho.Click
         SaveSetting(CurrentPreset, "Reverb", "CheckBoxEcho", CheckBoxEcho.Checked)
         frmMain.SetEffects()
-        Dirty = True
-        cmdApply.Enabled = True
+        Changed()
     End Sub
 
     Public WithEvents DetectRadio As frmFindRadio

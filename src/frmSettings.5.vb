@@ -74,13 +74,18 @@ Partial Public Class frmSettings
         frmMain.SetStatusBarMenus()
         frmMain.InitiateControls()
         If CwDirty Then CwHelper.InitCw(True)
+        KeepOriginals()
+        Dirty = False
+        CwDirty = False
+        cmdApply.Enabled = False
+    End Sub
+
+    ' What RollBack puts back.
+    Private Sub KeepOriginals()
         OriginalSerialPortSettings = GetAllSettings(CurrentPreset, "SerialPort")
         OriginalCwIdentiferSettings = GetAllSettings(CurrentPreset, "CW")
         OriginalReverbSettings = GetAllSettings(CurrentPreset, "Reverb")
         OriginalMiscSettings = GetAllSettings(CurrentPreset, "Misc")
-        Dirty = False
-        CwDirty = False
-        cmdApply.Enabled = False
     End Sub
 
     Private Function TestingTx() As Boolean

@@ -54,7 +54,8 @@ Module modDSP
     Private Const NrDelay As Integer = 8
     Private NrHistory(NrDelay - 1) As Double
 
-    Private Function Prefix() As String
+    ' The receive values are kept under "Rx" names.
+    Friend Function Prefix() As String
         Return If(frmMain.EqInTx, "", "Rx")
     End Function
 
@@ -62,7 +63,7 @@ Module modDSP
         Return Val(GetSetting(CurrentPreset, ControlGroup, Prefix() & key, defaultValue))
     End Function
 
-    Private Function Switch(ByVal key As String) As Boolean
+    Friend Function Switch(ByVal key As String) As Boolean
         Return CBool(GetSetting(CurrentPreset, ControlGroup, Prefix() & key, "False"))
     End Function
 

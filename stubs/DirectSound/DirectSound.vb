@@ -230,6 +230,12 @@ Namespace Microsoft.DirectX.DirectSound
             worker = Nothing
         End Sub
 
+        Public Sub Write(ByVal offset As Integer, ByVal source As Array, ByVal flag As LockFlag)
+            SyncLock Gate
+                CopyTo(source, Data, offset)
+            End SyncLock
+        End Sub
+
         Public Property Disposed As Boolean
         Public Overridable Sub Dispose() Implements IDisposable.Dispose
             [Stop]()
@@ -300,12 +306,6 @@ Namespace Microsoft.DirectX.DirectSound
             End Get
         End Property
 
-        Public Sub Write(ByVal offset As Integer, ByVal source As Array, ByVal flag As LockFlag)
-            SyncLock Gate
-                CopyTo(source, Data, offset)
-            End SyncLock
-        End Sub
-
         ''' <summary>Reads ranks(0) values of the given type from the byte offset on, wrapping round.</summary>
         Public Function Read(ByVal bufferStartingLocation As Integer, ByVal returnedDataType As Type, ByVal flag As LockFlag, ByVal ParamArray ranks As Integer()) As Array
             Dim result = Array.CreateInstance(returnedDataType, ranks(0))
@@ -363,12 +363,6 @@ Namespace Microsoft.DirectX.DirectSound
                 Return New BufferCaps With {.BufferBytes = Data.Length, .ControlEffects = effectsAllowed}
             End Get
         End Property
-
-        Public Sub Write(ByVal offset As Integer, ByVal source As Array, ByVal flag As LockFlag)
-            SyncLock Gate
-                CopyTo(source, Data, offset)
-            End SyncLock
-        End Sub
 
         Public Sub Play(ByVal priority As Integer, ByVal flags As BufferPlayFlags)
             playFrom = speaker.Now() - Position

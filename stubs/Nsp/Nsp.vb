@@ -39,7 +39,7 @@ Namespace Global
         ' Multiplies the n values by a Hann window.
         Public Sub nspdWinHannP(ByRef Vec As Double, ByVal N As Integer)
             For i = 0 To N - 1
-                Unsafe.Add(Vec, i) *= 0.5 - 0.5 * Math.Cos(2 * Math.PI * i / (N - 1))
+                Unsafe.Add(Vec, i) *= Window(NSP_WindowType.NSP_WinHann, i, N)
             Next
         End Sub
 
