@@ -15,9 +15,9 @@ Module HRD
 
     Public Function OpenHRDport(Optional ByVal SurpressMessages As Boolean = False) As Boolean
         Try
-            ' A second call replaces any live socket, so only one connection to the IP Server
+            ' A second call closes any earlier socket, so only one connection to the IP Server
             ' exists at a time.
-            If client IsNot Nothing AndAlso client.Connected Then
+            If client IsNot Nothing Then
                 client.Close()
             End If
         Catch ex As Exception
@@ -161,25 +161,29 @@ Module HRD
 
         'having an intermittent race condition between the polling loop and program initiated commands
         'set flag to surpress message box and attemp to re-connect
-        If HadHRDConection AndAlso (client Is Nothing Or clientStream Is Nothing) Then
-            CloseHrdPort()
-            If Not OpenHRDport(True) Then
-                If MsgBox("Unable to estabish connection to HRD IP Server" & Chr(13) & Chr(13) & _
-                  "If you select Cancel, you'll have to restart the software or go to Serial Port Setup to re-initalize the connection to HRD", MsgBoxStyle.RetryCancel + MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground, Application.ProductName) = MsgBoxResult.Retry Then
-                    ' Retry keeps the flag set, so the next command tries again. Cancel clears it,
-                    ' and later commands return "" without reconnecting.
-                    HadHRDConection = True
+        ' The reconnect holds the lock, so two threads that find the link cleared do not both
+        ' reconnect.
+        SyncLock HrdLock
+            If HadHRDConection AndAlso (client Is Nothing Or clientStream Is Nothing) Then
+                CloseHrdPort()
+                If Not OpenHRDport(True) Then
+                    If MsgBox("Unable to estabish connection to HRD IP Server" & Chr(13) & Chr(13) & _
+                      "If you select Cancel, you'll have to restart the software or go to Serial Port Setup to re-initalize the connection to HRD", MsgBoxStyle.RetryCancel + MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground, Application.ProductName) = MsgBoxResult.Retry Then
+                        ' Retry keeps the flag set, so the next command tries again. Cancel clears it,
+                        ' and later commands return "" without reconnecting.
+                        HadHRDConection = True
+                    Else
+                        HadHRDConection = False
+                    End If
                 Else
-                    HadHRDConection = False
+                    MsgBox("Connection successful to: " & HRDId & "  " & HRDRadio, MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground + MsgBoxStyle.OkOnly, Application.ProductName)
                 End If
-            Else
-                MsgBox("Connection successful to: " & HRDId & "  " & HRDRadio, MsgBoxStyle.Information + MsgBoxStyle.MsgBoxSetForeground + MsgBoxStyle.OkOnly, Application.ProductName)
+
             End If
+        End SyncLock
 
-        End If
-
-        ' Only the exchange is serialised. SetHRDLock holds this same monitor, and a monitor can
-        ' be re-entered, so the holding thread can still send.
+        ' The exchange is serialised. SetHRDLock holds this same monitor, and a monitor can be
+        ' re-entered, so the holding thread can still send.
         SyncLock HrdLock
             Return _sendAndReceiveHRD(command)
         End SyncLock
@@ -218,9 +222,15 @@ Module HRD
                 Thread.Sleep(20)
             End While
 
-            ' Only one Read is done, so the reply is whatever has arrived by then.
+            ' A longer reply can come in more than one segment, so reading goes on until the length
+            ' in the reply's first 4 bytes has arrived.
             If clientStream.DataAvailable Then
-                clientStream.Read(HRDReply, 0, HRDReply.Length - 1)
+                Dim got As Integer = 0
+                Do
+                    Dim n As Integer = clientStream.Read(HRDReply, got, HRDReply.Length - 1 - got)
+                    If n = 0 Then Exit Do
+                    got += n
+                Loop While got < 4 OrElse got < BitConverter.ToInt32(HRDReply, 0)
             End If
         Catch ex As Exception
             Return ""
@@ -327,17 +337,20 @@ Module HRD
 
             'if user screwed around with COM close connection.
             'Pressing Cancel in error dialog act as an Off-TX during CW shows up as network error
-            If Not client Is Nothing Then
-                client.Close()
-            End If
-            ' Clearing both references is what makes the next SendAndReceiveHRD reconnect while
-            ' HadHRDConection is set.
-            client = Nothing
+            ' Under the lock, so no other thread's exchange is cut off in flight.
+            SyncLock HrdLock
+                If Not client Is Nothing Then
+                    client.Close()
+                End If
+                ' Clearing both references is what makes the next SendAndReceiveHRD reconnect while
+                ' HadHRDConection is set.
+                client = Nothing
 
-            If Not clientStream Is Nothing Then
-                clientStream.Close()
-            End If
-            clientStream = Nothing
+                If Not clientStream Is Nothing Then
+                    clientStream.Close()
+                End If
+                clientStream = Nothing
+            End SyncLock
         End If
 
         Return response
@@ -358,15 +371,17 @@ Module HRD
             'if user screwed around with COM close connection.
             'Pressing Cancel in error dialog act as an Off-TX during CW shows up as network error
 
-            If Not client Is Nothing Then
-                client.Close()
-            End If
-            client = Nothing
+            SyncLock HrdLock
+                If Not client Is Nothing Then
+                    client.Close()
+                End If
+                client = Nothing
 
-            If Not clientStream Is Nothing Then
-                clientStream.Close()
-            End If
-            clientStream = Nothing
+                If Not clientStream Is Nothing Then
+                    clientStream.Close()
+                End If
+                clientStream = Nothing
+            End SyncLock
         End If
 
     End Sub
@@ -375,14 +390,14 @@ Module HRD
         ' Taking the lock means no exchange is mid-read when the socket closes.
         SyncLock HrdLock
             Try
-                If client IsNot Nothing AndAlso client.Connected Then
+                If clientStream IsNot Nothing Then
                     clientStream.Close()
                     clientStream = Nothing
                 End If
             Catch ex As Exception
             End Try
             Try
-                If client IsNot Nothing AndAlso client.Connected Then
+                If client IsNot Nothing Then
                     client.Close()
                 End If
                 client = Nothing

@@ -2,6 +2,10 @@
 ''' Keeps each form's position and size in the settings under the form's name.
 ''' </summary>
 Module Windows
+    ' The one hidden window that owns every help window, so that a help window is not owned by
+    ' the dialog that opened it, and no new window is made for each click on Help.
+    Public ReadOnly HelpParent As New Form
+
     Public Sub SaveWindowPos(ByVal f As Form)
         If f.WindowState <> FormWindowState.Normal Then Exit Sub
         SaveSetting(Application.ProductName, "Windows", f.Name & "Left", CStr(f.Left))

@@ -69,11 +69,15 @@ Public Class frmFindRadio
         If chkDisableHandShake.Checked And chkDisableHandShake.Enabled Then
             Panel1.Enabled = True
             DisableKenwoodHandshake = chkDisableHandShake.Checked
+        Else
+            DisableKenwoodHandshake = False
         End If
 
         If chkDisableRTS.Checked And chkDisableRTS.Enabled Then
             Panel1.Enabled = True
             DisableYaesuRTS = chkDisableRTS.Checked
+        Else
+            DisableYaesuRTS = False
         End If
 
         ' cmbPower sits inside Panel1, so it reports disabled whenever the panel is disabled, and

@@ -22,14 +22,15 @@ Public Class frmGraph
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
     End Sub
     Private Sub DrawGraph()
-        Dim HorzPen As New Pen(Color.Yellow, 2)
-        Dim VertPen As New Pen(Color.Green, 1)
+        ' Static, so each frame reuses the same pens and font instead of leaking new ones.
+        Static HorzPen As New Pen(Color.Yellow, 2)
+        Static VertPen As New Pen(Color.Green, 1)
         gg.DrawLine(HorzPen, 50, 328, 640, 328)
         gg.DrawLine(HorzPen, 50, 0, 50, 328)
         Dim hi As Integer
         For hi = 0 To 600
         Next
-        Dim DBFont As New Font("Arial", 9, FontStyle.Regular)
+        Static DBFont As New Font("Arial", 9, FontStyle.Regular)
         gg.DrawString("0 dB", DBFont, Brushes.White, 5, 0)
         ' Half the form's font height centres the line on its label.
         gg.DrawLine(VertPen, 50, 0 + Font.Height \ 2, bt.Width, 0 + Font.Height \ 2)
@@ -49,15 +50,15 @@ Public Class frmGraph
     End Sub
     Public Sub _PlotGraph(ByVal M() As Double)
         Static MMM(4096) As Double
-        Dim pb As New Bitmap(1, 1)
-        Dim pb2 As New Bitmap(1, 1)
+        Static pb As New Bitmap(1, 1)
+        Static pb2 As New Bitmap(1, 1)
         pb.SetPixel(0, 0, Color.White)
         pb2.SetPixel(0, 0, Color.Black)
         Dim Peak As Double
         Peak = nspdMax(M, 2048)
         ' The peak reaches row 0. A peak of 0.5 gives a factor of 654, so a value of 0.25 plots at
-        ' row 163.
-        nspdbMpy1(327 / Peak, M, 2048)
+        ' row 163. A silent block (peak 0) is left unscaled and plots on the bottom row.
+        If Peak > 0 Then nspdbMpy1(327 / Peak, M, 2048)
         DrawGraph()
         Dim hj As Integer = 50
         Do

@@ -325,7 +325,7 @@ Public Class frmLicenseManager
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        Help.ShowHelp(New Form, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "540")
+        Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "540")
     End Sub
 
     Private Sub txtEmail_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtEmail.TextChanged

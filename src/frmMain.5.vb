@@ -138,6 +138,7 @@ Partial Public Class frmMain
                     End If
                 End If
             End If
+            Return True
         Else
             If ShowMessages Then
                 VB.Interaction.MsgBox("Unable to Setup Effects Processor" & vbCr & vbCr & "Sound Card does not support Effects", MsgBoxStyle.Information, Application.ProductName)
@@ -146,6 +147,7 @@ Partial Public Class frmMain
             VB.Interaction.SaveSetting(CurrentPreset, "Devices", "ReverbEnabled", CStr(False))
             sldCompressor.Value = sldCompressor.Minimum
             sldCompressor.Enabled = False
+            Return False
         End If
     End Function
 

@@ -151,7 +151,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub HelpToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpToolStripMenuItem.Click
-        Help.ShowHelp(New Form, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TableOfContents)
+        Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TableOfContents)
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles AboutToolStripMenuItem.Click

@@ -64,12 +64,12 @@ Public Class frmManagePresets
             Next
         End If
         ' The list is sorted, so this selects the alphabetically first preset and raises
-        ' SelectedIndexChanged to reset the buttons.
-        lstBox.SelectedIndex = 0
+        ' SelectedIndexChanged to reset the buttons. An empty list has nothing to select.
+        If lstBox.Items.Count > 0 Then lstBox.SelectedIndex = 0
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        Help.ShowHelp(New Form, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "90")
+        Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "90")
     End Sub
 
     Private Sub cmdRename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRename.Click
@@ -101,9 +101,9 @@ Public Class frmManagePresets
             txtRename.Focus()
             Exit Sub
         End If
-        ' CurrentPreset has the form ProductName\name, so any name contained in that path is
-        ' refused, e.g. "ock" while "Rock" is active.
-        If CurrentPreset.ToLower.Contains(txtRename.Text.ToString.ToLower) Then
+        ' CurrentPreset has the form ProductName\name, so the whole path is compared, ignoring
+        ' case.
+        If CurrentPreset.ToLower.Equals((Application.ProductName & "\" & txtRename.Text.ToString).ToLower) Then
             MsgBox("Destination Name is same as the Current Preset.", MsgBoxStyle.Exclamation, Application.ProductName)
             txtRename.SelectAll()
             txtRename.Focus()

@@ -364,11 +364,11 @@ Partial Public Class frmSettings
                     MsgBox("Aux/PTT Serial Port can not be the same as Primary Port", vbInformation + vbMsgBoxSetForeground, Application.ProductName)
                     Return True
                 End If
-                If cmbPrimaryPort.SelectedItem.ToString = cmbCatPort.SelectedItem.ToString Then
+                If chkUseCATPort.Checked AndAlso cmbPrimaryPort.SelectedItem.ToString = cmbCatPort.SelectedItem.ToString Then
                     MsgBox("CAT Port can not be the same as Primary Port", vbInformation + vbMsgBoxSetForeground, Application.ProductName)
                     Return True
                 End If
-                If chkSecondPort.Checked AndAlso cmbSecondPort.SelectedItem.ToString = cmbCatPort.SelectedItem.ToString Then
+                If chkSecondPort.Checked AndAlso chkUseCATPort.Checked AndAlso cmbSecondPort.SelectedItem.ToString = cmbCatPort.SelectedItem.ToString Then
                     MsgBox("Aux/PTT Port can not be the same as CAT Port", vbInformation + vbMsgBoxSetForeground, Application.ProductName)
                     Return True
                 End If
@@ -435,7 +435,7 @@ Partial Public Class frmSettings
         End Select
 
         ' Tabs outside 0 to 4 pass an empty topic ID.
-        Help.ShowHelp(New Form, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, HelpMsg)
+        Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, HelpMsg)
     End Sub
 
     Private Sub txtCallSign_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCallSign.TextChanged

@@ -39,6 +39,7 @@ Public Class frmSound
             ' state is reapplied.
             frmMain.WaveMixer.SetMixerState(GetSetting(CurrentPreset, "Devices", "WaveLevels", frmMain.WaveMixer.GetMixerState(_Int)))
             With frmMain.WaveMixer
+                WaveVolumeControlNumber = -1
                 For _Value = 0 To .NControls - 1
                     .ControlNumber = _Value
                     ' There is no Exit For, so the last control whose name contains "VOL" wins.
@@ -62,8 +63,9 @@ Public Class frmSound
                 For _Value = 0 To .NControls - 1
                     .ControlNumber = _Value
                     If InStr(UCase(.ControlName), "MUT") <> 0 Then
-                        chkWaveMute.Checked = CBool(.GetControlValue(0))
+                        ' The number is kept first, as setting Checked writes the mute to it.
                         WaveMuteControlNumber = .ControlNumber
+                        chkWaveMute.Checked = CBool(.GetControlValue(0))
                         Exit For
                     End If
                 Next _Value
@@ -208,6 +210,7 @@ Public Class frmSound
             ' current state is reapplied.
             frmMain.RxMixer.SetMixerState(GetSetting(CurrentPreset, "Devices", "RxWaveLevels", frmMain.RxMixer.GetMixerState(_Int)))
             With frmMain.RxMixer
+                WaveVolumeControlNumber = -1
                 For _Value = 0 To .NControls - 1
                     .ControlNumber = _Value
                     If InStr(UCase(.ControlName), "VOL") <> 0 Then
@@ -228,8 +231,8 @@ Public Class frmSound
                 For _Value = 0 To .NControls - 1
                     .ControlNumber = _Value
                     If InStr(UCase(.ControlName), "MUT") <> 0 Then
-                        chkRXWaveMute.Checked = CBool(.GetControlValue(0))
                         WaveMuteControlNumber = .ControlNumber
+                        chkRXWaveMute.Checked = CBool(.GetControlValue(0))
                         Exit For
                     End If
                 Next _Value
@@ -524,8 +527,8 @@ Public Class frmSound
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        ' A new Form is passed as the help parent, so the help window is not owned by this dialog.
-        Help.ShowHelp(New Form, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "55")
+        ' The shared hidden HelpParent owns the help window, not this dialog.
+        Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "55")
     End Sub
 
     Private Sub sldMicBoost_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldMicBoost.Scroll

@@ -357,13 +357,13 @@ Public Class frmSoundDevices
     ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles cmdOkay.Click
 
-        ' Form data is processed
-        Dirty = False
-
         Cursor = Cursors.WaitCursor
 
         ' Save changes
         If Save() Then
+
+            ' Form data is processed
+            Dirty = False
 
             ' close form if okay
             Cursor = Cursors.Default
@@ -577,7 +577,7 @@ Public Class frmSoundDevices
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        Help.ShowHelp(New Form(), Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "75")
+        Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, "75")
     End Sub
 
 

@@ -100,7 +100,7 @@ Public Class frmVacLevels
     End Sub
 
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
-        Help.ShowHelp(New System.Windows.Forms.Form, Application.StartupPath & _
+        Help.ShowHelp(HelpParent, Application.StartupPath & _
                        "\equalizer_net.chm", HelpNavigator.TopicId, "65")
 
     End Sub

@@ -668,9 +668,11 @@ Partial Module modSPL2VB
     Public Declare Sub nspwFilter2DP Lib "nsp.dll" Alias "nspwFilter2D" (ByRef X As Int16, ByVal xCols As Int32, ByVal xRows As Int32, ByRef h As Int16, ByVal hCols As Int32, ByVal hRows As Int32, ByRef y As Int16, ByVal ScaleMode As Int32, ByRef ScaleFactor As Int32)
     ''' <summary>
     ''' The name is the stdcall decoration of a function with no argument bytes. It comes from
-    ''' LibVers.dll, not from nsp.dll.
+    ''' LibVers.dll, not from nsp.dll. It returns a pointer to the structure, which is copied out
+    ''' with Marshal.PtrToStructure, since a structure with character arrays cannot be returned
+    ''' by value.
     ''' </summary>
-    Public Declare Function nspGetLibVersionVBP Lib "LibVers.dll" Alias "_nspGetLibVersionVB@0" () As NSPLibVersion
+    Public Declare Function nspGetLibVersionVBP Lib "LibVers.dll" Alias "_nspGetLibVersionVB@0" () As IntPtr
 
 #End Region
 
@@ -724,15 +726,15 @@ Partial Module modSPL2VB
         ' receives -1 and raises ArgumentException, so the function fails instead of returning the
         ' full field.
         Dim tmp As NSPLibVersion
-        tmp = nspGetLibVersionVBP()
+        tmp = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(nspGetLibVersionVBP(), GetType(NSPLibVersion)), NSPLibVersion)
 
-        ' InStr is 1-based. Option Compare Text makes it compare case-insensitively, which does
-        ' not change where Chr(0) is found.
-        tmp.Namee = Microsoft.VisualBasic.Left(tmp.Namee, InStr(1, tmp.Namee, Chr(0)) - 1)
-        tmp.InternalVersionn = Microsoft.VisualBasic.Left(tmp.InternalVersionn, InStr(1, tmp.InternalVersionn, Chr(0)) - 1)
-        tmp.Versionn = Microsoft.VisualBasic.Left(tmp.Versionn, InStr(1, tmp.Versionn, Chr(0)) - 1)
-        tmp.BuildDate = Microsoft.VisualBasic.Left(tmp.BuildDate, InStr(1, tmp.BuildDate, Chr(0)) - 1)
-        tmp.CallConv = Microsoft.VisualBasic.Left(tmp.CallConv, InStr(1, tmp.CallConv, Chr(0)) - 1)
+        ' InStr is 1-based. The comparison is binary, because Option Compare Text would treat
+        ' Chr(0) as ignorable and find it at position 1.
+        tmp.Namee = Microsoft.VisualBasic.Left(tmp.Namee, InStr(1, tmp.Namee, Chr(0), CompareMethod.Binary) - 1)
+        tmp.InternalVersionn = Microsoft.VisualBasic.Left(tmp.InternalVersionn, InStr(1, tmp.InternalVersionn, Chr(0), CompareMethod.Binary) - 1)
+        tmp.Versionn = Microsoft.VisualBasic.Left(tmp.Versionn, InStr(1, tmp.Versionn, Chr(0), CompareMethod.Binary) - 1)
+        tmp.BuildDate = Microsoft.VisualBasic.Left(tmp.BuildDate, InStr(1, tmp.BuildDate, Chr(0), CompareMethod.Binary) - 1)
+        tmp.CallConv = Microsoft.VisualBasic.Left(tmp.CallConv, InStr(1, tmp.CallConv, Chr(0), CompareMethod.Binary) - 1)
         Return tmp
     End Function
 

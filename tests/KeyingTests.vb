@@ -209,6 +209,18 @@ Public Class KeyingTests
         Assert.Equal(TransmitSignals.GetLength(0), settings.cmbSignalTo.Items.Count)
         settings.InitSettingForm()
         Assert.Equal(TransmitSignals.GetLength(0), settings.cmbSignalTo.Items.Count)
+
+        ' CAT use is turned off without a port clash, though the CAT port names the primary port.
+        Dim port = My.MyProject.Forms.frmMain.GetOrderedPortNames().FirstOrDefault()
+        If port Is Nothing Then Return
+        settings.cmbSignalTo.SelectedItem = "RTS"
+        settings.chkDisableComm.Checked = False
+        settings.chkUseCATPort.Checked = True
+        Dim told = Answer("OK")
+        settings.cmbCatPort.SelectedItem = port
+        Assert.Equal(1, told())
+        settings.chkUseCATPort.Checked = False
+        Assert.Equal("False", GetSetting(Preset, "SerialPort", "chkUseCATPort"))
     End Sub
 
     ' The keying rules.

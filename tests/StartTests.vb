@@ -138,6 +138,14 @@ Public Class StartTests
         Assert.Equal(1, told())
         Assert.Equal("True", GetSetting(ProductName, "FirstRun", "FirstRun", "True"))
         Assert.Null(GetAllSettings(ProductName, "PresetList"))
+        ' Manage Presets opens on the empty list.
+        Dim listed = -1
+        WhenShown(Of frmManagePresets)(Sub(f)
+                                           listed = f.lstBox.Items.Count
+                                           f.Close()
+                                       End Sub)
+        main.SavePresetToolStripMenuItem.PerformClick()
+        Assert.Equal(0, listed)
     End Sub
 
     <Fact>

@@ -211,9 +211,14 @@ Public Class WindowTests
 
     <Fact>
     Public Sub SoundCardLevelsAreKept()
+        SaveSetting(Preset, "Devices", "WaveLevels", "65535,1,65535,0")
         Dim main = StartMain()
         main.SetLevelsToolStripMenuItem.PerformClick()
         Dim levels = My.MyProject.Forms.frmSound
+        ' The stored mute is shown, and the box writes to the mute control alone.
+        Assert.True(levels.chkWaveMute.Checked)
+        levels.chkWaveMute.Checked = False
+        Assert.Equal("65535,0,65535,0", frmMain.WaveMixer.GetMixerState(0S))
         Scroll(levels.sldMaster, 40)
         levels.Close()
         Assert.StartsWith("40,", GetSetting(Preset, "Devices", "SoundCardLevels"))
