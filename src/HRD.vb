@@ -161,8 +161,9 @@ Module HRD
 
         'having an intermittent race condition between the polling loop and program initiated commands
         'set flag to surpress message box and attemp to re-connect
-        ' The reconnect holds the lock, so two threads that find the link cleared do not both
-        ' reconnect.
+        ' The reconnect and the exchange hold the lock, so two threads that find the link cleared
+        ' do not both reconnect. SetHRDLock holds this same monitor, and a monitor can be
+        ' re-entered, so the holding thread can still send.
         SyncLock HrdLock
             If HadHRDConection AndAlso (client Is Nothing Or clientStream Is Nothing) Then
                 CloseHrdPort()
@@ -180,11 +181,7 @@ Module HRD
                 End If
 
             End If
-        End SyncLock
 
-        ' The exchange is serialised. SetHRDLock holds this same monitor, and a monitor can be
-        ' re-entered, so the holding thread can still send.
-        SyncLock HrdLock
             Return _sendAndReceiveHRD(command)
         End SyncLock
     End Function
@@ -337,20 +334,9 @@ Module HRD
 
             'if user screwed around with COM close connection.
             'Pressing Cancel in error dialog act as an Off-TX during CW shows up as network error
-            ' Under the lock, so no other thread's exchange is cut off in flight.
-            SyncLock HrdLock
-                If Not client Is Nothing Then
-                    client.Close()
-                End If
-                ' Clearing both references is what makes the next SendAndReceiveHRD reconnect while
-                ' HadHRDConection is set.
-                client = Nothing
-
-                If Not clientStream Is Nothing Then
-                    clientStream.Close()
-                End If
-                clientStream = Nothing
-            End SyncLock
+            ' CloseHrdPort closes under the lock and clears both references, which is what makes
+            ' the next SendAndReceiveHRD reconnect while HadHRDConection is set.
+            CloseHrdPort()
         End If
 
         Return response
@@ -371,17 +357,7 @@ Module HRD
             'if user screwed around with COM close connection.
             'Pressing Cancel in error dialog act as an Off-TX during CW shows up as network error
 
-            SyncLock HrdLock
-                If Not client Is Nothing Then
-                    client.Close()
-                End If
-                client = Nothing
-
-                If Not clientStream Is Nothing Then
-                    clientStream.Close()
-                End If
-                clientStream = Nothing
-            End SyncLock
+            CloseHrdPort()
         End If
 
     End Sub
