@@ -1,10 +1,15 @@
-Imports WindowsApplication1.clsPortAudio
 Imports Microsoft.DirectX.DirectSound
 Imports Microsoft.Win32
 Imports System.IO.Ports
 Imports System.ComponentModel
 Imports System.Threading
 Imports System.Timers
+Imports System.Management
+Imports System.Drawing.Drawing2D
+Imports Microsoft.DirectX
+Imports System.Windows.Forms.ComboBox
+Imports System.Windows.Forms.ComboBox.ObjectCollection
+Imports System
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmMain
@@ -329,5 +334,105 @@ Partial Public Class frmMain
     Friend WithEvents sldNotchDepth As System.Windows.Forms.TrackBar
     Friend WithEvents Label15 As System.Windows.Forms.Label
     Friend WithEvents txtNotchFreq As System.Windows.Forms.TextBox
+    Friend WithEvents lblNotchDepth As System.Windows.Forms.Label
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents StatusTxRX As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusModeButton As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents StatusReceiveOnly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusSpaceBar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusNoiseGate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusXmitOnly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ModeStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusReceiveSettings As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusNR As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusClock As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents StatusResetID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusOnTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusNextXmit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusEveryXmit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusDisableCwID As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents sldCompressor As System.Windows.Forms.TrackBar
+    Friend WithEvents lblComp As System.Windows.Forms.Label
+    Friend WithEvents lblCompTitle As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents prgDspIn As System.Windows.Forms.ProgressBar
+    Friend WithEvents prgDspOut As System.Windows.Forms.ProgressBar
+    Friend WithEvents grpNoiseGate As System.Windows.Forms.GroupBox
+    Friend WithEvents sldNoiseGateLevel As System.Windows.Forms.TrackBar
+    Friend WithEvents lblNoiseGateDelay As System.Windows.Forms.Label
+    Friend WithEvents lblNoiseGateLevel As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents sldNoiseGateDelay As System.Windows.Forms.TrackBar
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents CwIdentifierSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CwIdentifierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SerialPortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CatSerialPortToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EffectsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVACLevels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadPresetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SavePresetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmbPresetList As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ResetToFactoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusNotch As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents SetEqualizerFlatToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents HelpProvider As System.Windows.Forms.HelpProvider
+    Friend WithEvents MiscToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents StatusIdAfterTransmit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ReceiveSettingsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RunTrayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTray As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents RestoreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CloseEqualizerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SendIDToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusAGC As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents SignalPort As System.IO.Ports.SerialPort
+    Friend WithEvents StatusTune As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InOverLoad As System.Windows.Forms.PictureBox
+    Friend WithEvents OutOverLoad As System.Windows.Forms.PictureBox
+    Friend WithEvents EmailRenriRexSoftwareToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PurchaseLicenseKeyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TuneToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LoadPresetToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TrayPreset As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents CheckForUpdateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VerifyThread As System.ComponentModel.BackgroundWorker
+    Friend WithEvents AudioGraphToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RevesionHIstoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusOnTens As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CatPort As System.IO.Ports.SerialPort
+    Friend WithEvents AutoUpdate As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnPreset4 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPreset3 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPreset2 As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPreset1 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ContextMemoryMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ClearMemoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RenameMemoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents NewVersionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

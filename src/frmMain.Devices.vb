@@ -2,7 +2,6 @@ Imports System.Runtime.InteropServices
 Imports System.Windows
 Imports Microsoft.DirectX
 Imports Microsoft.DirectX.DirectSound
-Imports Microsoft.VisualC
 Imports MSSMixer100
 
 

@@ -3,7 +3,7 @@ Imports WindowsApplication1.modSPL2VB
 
 Partial Module modSPL2VB
 
-#Region "DSP ROUTINES 9"
+#Region "DSP ROUTINES"
 
     'Procedure : 	   nspwLmslInitDlyl
     '
