@@ -324,13 +324,13 @@ Module CwHelper
             End If
 
             If (c = Asc("|")) Then
-                merging = CBool(IIf(merging, False, True))
+                merging = Not merging
                 c = Asc(" ")
             ElseIf (c = Asc("*")) Then
-                dashing = CBool(IIf(dashing, False, True))
+                dashing = Not dashing
                 c = Asc(" ")
             ElseIf (c = Asc("^")) Then
-                spacing = CBool(IIf(spacing, False, True))
+                spacing = Not spacing
                 c = Asc(" ")
             Else
                 oq = True
@@ -370,7 +370,7 @@ Module CwHelper
                     qin = 1
                 End If
                 'here if there's something to send
-                c = CType(next_char(), Short)
+                c = next_char()
                 mdq(CByte(c))
                 If (nn = 0) Then
                     ' Each element already ends with one silent unit. A character adds 2 more for
@@ -398,8 +398,8 @@ Module CwHelper
                     mstate = MOP_XSPACE
                 Else 'send a dot or dash
                     ' Bits are read from 32768 downward; a clear bit selects a dot.
-                    eldot = CBool(IIf(((c3 And bit) <> 0), False, True))
-                    bit = CInt(bit / 2)
+                    eldot = (c3 And bit) = 0
+                    bit \= 2
                     m -= 1
                     n = spedge
                     edg = 0
@@ -414,7 +414,7 @@ Module CwHelper
                 If (n <= 0) Then
                     ' Key-down time excludes the two edges, which ondot and ondash already
                     ' subtract.
-                    n = CType(IIf(eldot, ondot, ondash), Integer)
+                    n = If(eldot, ondot, ondash)
                     mstate = MOP_KEYON
                 End If
 
@@ -435,7 +435,7 @@ Module CwHelper
                 n -= 1
                 If (n <= 0) Then
                     mstate = MOP_SPACING
-                    n = CType(IIf(eldot, spdotsp, spdashsp), Integer)
+                    n = If(eldot, spdotsp, spdashsp)
                     o = 0.0
                 End If
 
@@ -588,9 +588,9 @@ Module CwHelper
             CwBuffer(i) = CType(Math.Sin(tonephase) * sig, Short) 'Left
             CwBuffer(i + 1) = CType(Math.Cos(tonephase) * sig, Short) 'Right
 
-            tonephase += CDbl(tonedelta)
+            tonephase += tonedelta
             ' Wrapping keeps the phase small so Sin and Cos keep their precision over long runs.
-            If tonephase > TWOPI Then tonephase -= CDbl(TWOPI)
+            If tonephase > TWOPI Then tonephase -= TWOPI
 
             If TwoTone Then
                 dy = Math.Sin(tonephase1) * sig
@@ -598,8 +598,8 @@ Module CwHelper
                 CwBuffer(i) = CShort(CwBuffer(i) + dy)
                 CwBuffer(i + 1) = CShort(CwBuffer(i + 1) + dz)
 
-                tonephase1 += CDbl(tonedelta1)
-                If tonephase1 > TWOPI Then tonephase1 -= CDbl(TWOPI)
+                tonephase1 += tonedelta1
+                If tonephase1 > TWOPI Then tonephase1 -= TWOPI
             End If
 
             i += 2
@@ -643,7 +643,7 @@ Module CwHelper
 
             '*****************Init to read from Registry******************
 
-            IdBuffer = CType(GetSetting(CurrentPreset, "Cw", "txtCallSign", "YOUR CALL"), String) 'message
+            IdBuffer = GetSetting(CurrentPreset, "Cw", "txtCallSign", "YOUR CALL") 'message
             level = CType(GetSetting(CurrentPreset, "Cw", "sldAudioLevel", "25"), Double)  'percentage (1-50)
             wpm = CType(GetSetting(CurrentPreset, "Cw", "sldSpeed", "20"), Double) 'wpm
             Interval = CType(GetSetting(CurrentPreset, "Cw", "sldInterval", "10"), Double) ' minutes
@@ -678,7 +678,7 @@ Module CwHelper
 
     Public Function IsSending() As Boolean
         ' UNINITIALISED and STANDBY count as idle; states 1 to 7 count as sending.
-        If (mstate > 0) And (mstate < MOP_STANDBY) Then
+        If (mstate > MOP_UNINITIALISED) And (mstate < MOP_STANDBY) Then
             Return True
         Else
             Return False
