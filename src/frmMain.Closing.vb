@@ -258,31 +258,31 @@ Partial Public Class frmMain
             ' original levels restored only when GetMixerState returns a string and sets state to
             ' 0.
             If WaveMixer.MixerNumber <> -1 Then
-                Dim y As String = WaveMixer.GetMixerState(state)
-                If y IsNot Nothing Then
+                Dim levels As String = WaveMixer.GetMixerState(state)
+                If levels IsNot Nothing Then
                     If state = 0 Then
-                        SaveSetting(CurrentPreset, "Devices", "WaveLevels", y)
+                        SaveSetting(CurrentPreset, "Devices", "WaveLevels", levels)
                         WaveMixer.SetMixerState(OrgWaveSettings)
                     End If
                 End If
             End If
         End If
-        Dim o As String
-        Dim i As String
-        Dim v As String
-        o = OutputGuid.ToString
-        i = MicInputGuid.ToString
-        v = LineInputGuid.ToString
+        Dim output As String
+        Dim mic As String
+        Dim lineIn As String
+        output = OutputGuid.ToString
+        mic = MicInputGuid.ToString
+        lineIn = LineInputGuid.ToString
         ' Each output device is reopened just long enough to write back the sound card settings
         ' captured earlier, first transmit, then receive.
-        OpenSoundCard(o, i, v)
+        OpenSoundCard(output, mic, lineIn)
         SetVistaSoundControls(OrignalSoundCardSettings)
         CloseSoundCard(False)
 
-        v = RxOutputGuid.ToString
-        i = MicInputGuid.ToString
-        o = LineInputGuid.ToString
-        OpenSoundCard(v, i, o)
+        output = RxOutputGuid.ToString
+        mic = MicInputGuid.ToString
+        lineIn = LineInputGuid.ToString
+        OpenSoundCard(output, mic, lineIn)
         SetVistaSoundControls(RxOrignalSoundCardSettings)
         CloseSoundCard(False)
 
@@ -291,10 +291,10 @@ Partial Public Class frmMain
             ' VAC and receive mixer states are only saved under the current preset here, not
             ' restored.
             If VACMixer.MixerNumber <> -1 Then
-                Dim ty As String = VACMixer.GetMixerState(state)
-                If ty IsNot Nothing Then
+                Dim levels As String = VACMixer.GetMixerState(state)
+                If levels IsNot Nothing Then
                     If state = 0 Then
-                        SaveSetting(CurrentPreset, "Devices", "VacLevels", ty)
+                        SaveSetting(CurrentPreset, "Devices", "VacLevels", levels)
                     End If
                 End If
             End If
@@ -302,11 +302,11 @@ Partial Public Class frmMain
 
         If RxMixer IsNot Nothing Then
             If RxMixer.MixerNumber <> -1 Then
-                Dim ty As String = RxMixer.GetMixerState(state)
+                Dim levels As String = RxMixer.GetMixerState(state)
 
-                If ty IsNot Nothing Then
+                If levels IsNot Nothing Then
                     If state = 0 Then
-                        SaveSetting(CurrentPreset, "Devices", "RxWaveLevels", ty)
+                        SaveSetting(CurrentPreset, "Devices", "RxWaveLevels", levels)
                     End If
                 End If
             End If

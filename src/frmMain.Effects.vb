@@ -155,11 +155,11 @@ Partial Public Class frmMain
 
         If Not CompObject Is Nothing Then
             ' Compression = 90 means off
-            Dim Temp As Integer = CInt(VB.Interaction.GetSetting(CurrentPreset, ControlGroup, sldCompressor.Name, 90))
+            Dim Compression As Integer = CInt(VB.Interaction.GetSetting(CurrentPreset, ControlGroup, sldCompressor.Name, 90))
             CompressorEffects = CompObject.AllParameters
             ' Compression is applied only above 90 and only on the transmit path; otherwise the
             ' else branch leaves the effect as a pass-through.
-            If Temp > 90 And EqInTx = True Then
+            If Compression > 90 And EqInTx = True Then
                 CompressorEffects.Attack = 5
                 CompressorEffects.Predelay = 1
                 CompressorEffects.Ratio = 3

@@ -7,15 +7,6 @@ Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
 #Region "Settings"
-    '
-    '
-    '
-    '
-    '
-    '
-    '
-    '
-    '
     Public Sub SetStatusBarMenus()
         ' A missing key defaults to False, which leaves both menus enabled.
         If GetSetting(CurrentPreset, "SerialPort", "chkDisableComm", False) = True Then
@@ -94,7 +85,7 @@ Partial Public Class frmMain
 
     End Sub
 #End Region
-#Region "Space Bar"
+#Region "Thread Variables"
     ''' <summary>
     ''' Copies the preset's settings into fields in one pass. Convert and CInt throw if stored text
     ''' is not a valid number or Boolean. RecordKeyRadio comes from the application-wide section,
