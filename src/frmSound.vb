@@ -21,7 +21,7 @@ Public Class frmSound
     End Sub
 
     Public Sub InitTxContols()
-        Dim _Int As Integer = 0, _Value As Short, _Min As Integer, _Max As Integer, _Step As Integer
+        Dim errorCode As Integer = 0, controlIndex As Short, _Min As Integer, _Max As Integer, _Step As Integer
         OpenSoundCard(frmMain.OutputGuid.ToString, My.Forms.frmMain.MicInputGuid.ToString, My.Forms.frmMain.LineInputGuid.ToString)
 
         ' When Rx and Tx share one output device, the Rx playback group is disabled.
@@ -37,18 +37,18 @@ Public Class frmSound
         Try
             ' Restores the saved mixer state before scanning it. With no saved entry, the current
             ' state is reapplied.
-            frmMain.WaveMixer.SetMixerState(GetSetting(CurrentPreset, "Devices", "WaveLevels", frmMain.WaveMixer.GetMixerState(_Int)))
+            frmMain.WaveMixer.SetMixerState(GetSetting(CurrentPreset, "Devices", "WaveLevels", frmMain.WaveMixer.GetMixerState(errorCode)))
             With frmMain.WaveMixer
                 WaveVolumeControlNumber = -1
-                For _Value = 0 To .NControls - 1
-                    .ControlNumber = _Value
+                For controlIndex = 0 To .NControls - 1
+                    .ControlNumber = controlIndex
                     ' There is no Exit For, so the last control whose name contains "VOL" wins.
                     ' The mute search below stops at the first "MUT" match.
                     If InStr(UCase(.ControlName), "VOL") <> 0 Then
                         WaveVolumeControlNumber = .ControlNumber
                     End If
 
-                Next _Value
+                Next controlIndex
                 If WaveVolumeControlNumber <> -1 Then
                     sldWave.Enabled = True
                     .ControlNumber = WaveVolumeControlNumber
@@ -60,15 +60,15 @@ Public Class frmSound
                     sldWave.Value = 0
                 End If
 
-                For _Value = 0 To .NControls - 1
-                    .ControlNumber = _Value
+                For controlIndex = 0 To .NControls - 1
+                    .ControlNumber = controlIndex
                     If InStr(UCase(.ControlName), "MUT") <> 0 Then
                         ' The number is kept first, as setting Checked writes the mute to it.
                         WaveMuteControlNumber = .ControlNumber
                         chkWaveMute.Checked = CBool(.GetControlValue(0))
                         Exit For
                     End If
-                Next _Value
+                Next controlIndex
             End With
         Catch
             sldWave.Enabled = False
@@ -76,16 +76,16 @@ Public Class frmSound
             Label2.Enabled = False
         End Try
 
-        sldMaster.Value = GetMasterVolume(_Int)
+        sldMaster.Value = GetMasterVolume(errorCode)
         ' A status of 0 from the Get call means the control exists on the open card. Any other
         ' value disables the slider.
-        If _Int = 0 Then
+        If errorCode = 0 Then
             sldMaster.Enabled = True
         Else
             sldMaster.Enabled = False
         End If
-        chkMasterMute.Checked = GetMasterMute(_Int)
-        If _Int = 0 Then
+        chkMasterMute.Checked = GetMasterMute(errorCode)
+        If errorCode = 0 Then
             chkMasterMute.Enabled = True
         Else
             chkMasterMute.Enabled = False
@@ -93,8 +93,8 @@ Public Class frmSound
             ' mute.
             chkMasterMute.Checked = False
         End If
-        sldPlayMic.Value = GetMicPlayBack(_Int)
-        If _Int = 0 Then
+        sldPlayMic.Value = GetMicPlayBack(errorCode)
+        If errorCode = 0 Then
             sldPlayMic.Enabled = True
             lblPlayMic.Enabled = True
         Else
@@ -104,17 +104,17 @@ Public Class frmSound
             sldPlayMic.Value = 0
             lblPlayMic.Enabled = False
         End If
-        chkMicPlayMute.Checked = GetMicPlayBackMute(_Int)
+        chkMicPlayMute.Checked = GetMicPlayBackMute(errorCode)
         ' Only a status of exactly 1 disables this checkbox. The other controls here test for
         ' status 0.
-        If _Int = 1 Then
+        If errorCode = 1 Then
             chkMicPlayMute.Enabled = False
             chkMicPlayMute.Checked = False
         Else
             chkMicPlayMute.Enabled = True
         End If
-        sldPlayLine.Value = GetLinePlayBack(_Int)
-        If _Int = 0 Then
+        sldPlayLine.Value = GetLinePlayBack(errorCode)
+        If errorCode = 0 Then
             sldPlayLine.Enabled = True
             lblPlayLine.Enabled = True
         Else
@@ -122,16 +122,16 @@ Public Class frmSound
             sldPlayLine.Value = 0
             lblPlayLine.Enabled = False
         End If
-        chkPlayLineMute.Checked = GetLinePlayBackMute(_Int)
-        If _Int = 0 Then
+        chkPlayLineMute.Checked = GetLinePlayBackMute(errorCode)
+        If errorCode = 0 Then
             chkPlayLineMute.Enabled = True
         Else
             chkPlayLineMute.Enabled = False
             chkPlayLineMute.Checked = False
         End If
 
-        sldRecordMic.Value = GetMicRecordVolume(_Int)
-        If _Int = 0 Then
+        sldRecordMic.Value = GetMicRecordVolume(errorCode)
+        If errorCode = 0 Then
             sldRecordMic.Enabled = True
             lblRecordMic.Enabled = True
         Else
@@ -140,10 +140,10 @@ Public Class frmSound
             lblRecordMic.Enabled = False
         End If
 
-        chkBoost.Checked = GetMicBoost(_Int)
+        chkBoost.Checked = GetMicBoost(errorCode)
         ' A device with an on/off boost uses chkBoost. Otherwise the stepped boost slider is used,
         ' but only when GetMicSliderDetails returns 0.
-        If _Int = 0 Then
+        If errorCode = 0 Then
             chkBoost.Enabled = True
             Label3.Enabled = True
             sldMicBoost.Enabled = False
@@ -154,7 +154,7 @@ Public Class frmSound
 
             ' Only a return of 0 from GetMicSliderDetails enables the boost slider and applies its
             ' range and step.
-            If GetMicSliderDetails(_Int, _Min, _Max, _Step) = 0 Then
+            If GetMicSliderDetails(errorCode, _Min, _Max, _Step) = 0 Then
 
 
                 Label3.Enabled = True
@@ -167,7 +167,7 @@ Public Class frmSound
                 sldMicBoost.LargeChange = _Step
                 sldMicBoost.SmallChange = _Step
                 sldMicBoost.TickFrequency = _Step
-                sldMicBoost.Value = GetMicSliderBoost(_Int)
+                sldMicBoost.Value = GetMicSliderBoost(errorCode)
                 ' The label shows the boost with a leading "+", for example "+10 dB".
                 lblBoostSlider.Text = "+" & sldMicBoost.Value.ToString & " dB"
 
@@ -192,7 +192,7 @@ Public Class frmSound
     End Sub
 
     Public Sub InitRxContols()
-        Dim _Int As Integer = 0, _Value As Short
+        Dim errorCode As Integer = 0, controlIndex As Short
 
         OpenSoundCard(frmMain.RxOutputGuid.ToString, My.Forms.frmMain.MicInputGuid.ToString, My.Forms.frmMain.LineInputGuid.ToString)
 
@@ -208,16 +208,16 @@ Public Class frmSound
         Try
             ' Restores the saved Rx mixer state before scanning it. With no saved entry, the
             ' current state is reapplied.
-            frmMain.RxMixer.SetMixerState(GetSetting(CurrentPreset, "Devices", "RxWaveLevels", frmMain.RxMixer.GetMixerState(_Int)))
+            frmMain.RxMixer.SetMixerState(GetSetting(CurrentPreset, "Devices", "RxWaveLevels", frmMain.RxMixer.GetMixerState(errorCode)))
             With frmMain.RxMixer
                 WaveVolumeControlNumber = -1
-                For _Value = 0 To .NControls - 1
-                    .ControlNumber = _Value
+                For controlIndex = 0 To .NControls - 1
+                    .ControlNumber = controlIndex
                     If InStr(UCase(.ControlName), "VOL") <> 0 Then
                         WaveVolumeControlNumber = .ControlNumber
                     End If
 
-                Next _Value
+                Next controlIndex
                 If WaveVolumeControlNumber <> -1 Then
                     sldRxWave.Enabled = True
                     .ControlNumber = WaveVolumeControlNumber
@@ -228,14 +228,14 @@ Public Class frmSound
                     sldRxWave.Value = 0
                 End If
 
-                For _Value = 0 To .NControls - 1
-                    .ControlNumber = _Value
+                For controlIndex = 0 To .NControls - 1
+                    .ControlNumber = controlIndex
                     If InStr(UCase(.ControlName), "MUT") <> 0 Then
                         WaveMuteControlNumber = .ControlNumber
                         chkRXWaveMute.Checked = CBool(.GetControlValue(0))
                         Exit For
                     End If
-                Next _Value
+                Next controlIndex
             End With
         Catch
             sldRxWave.Enabled = False
@@ -243,21 +243,21 @@ Public Class frmSound
             Label9.Enabled = False
         End Try
 
-        sldRxMaster.Value = GetMasterVolume(_Int)
-        If _Int = 0 Then
+        sldRxMaster.Value = GetMasterVolume(errorCode)
+        If errorCode = 0 Then
             sldRxMaster.Enabled = True
         Else
             sldRxMaster.Enabled = False
         End If
-        chkRxMasterMute.Checked = GetMasterMute(_Int)
-        If _Int = 0 Then
+        chkRxMasterMute.Checked = GetMasterMute(errorCode)
+        If errorCode = 0 Then
             chkRxMasterMute.Enabled = True
         Else
             chkRxMasterMute.Enabled = False
             chkRxMasterMute.Checked = False
         End If
-        sldRxPlayMic.Value = GetMicPlayBack(_Int)
-        If _Int = 0 Then
+        sldRxPlayMic.Value = GetMicPlayBack(errorCode)
+        If errorCode = 0 Then
             sldRxPlayMic.Enabled = True
             lblRxPlayMic.Enabled = True
         Else
@@ -265,15 +265,15 @@ Public Class frmSound
             sldRxPlayMic.Value = 0
             lblRxPlayMic.Enabled = False
         End If
-        chkRxPlayMicMute.Checked = GetMicPlayBackMute(_Int)
-        If _Int = 1 Then
+        chkRxPlayMicMute.Checked = GetMicPlayBackMute(errorCode)
+        If errorCode = 1 Then
             chkRxPlayMicMute.Enabled = False
             chkRxPlayMicMute.Checked = False
         Else
             chkRxPlayMicMute.Enabled = True
         End If
-        sldRxPlayLine.Value = GetLinePlayBack(_Int)
-        If _Int = 0 Then
+        sldRxPlayLine.Value = GetLinePlayBack(errorCode)
+        If errorCode = 0 Then
             sldRxPlayLine.Enabled = True
             lblRxPlayLine.Enabled = True
         Else
@@ -281,16 +281,16 @@ Public Class frmSound
             sldRxPlayLine.Value = 0
             lblRxPlayLine.Enabled = False
         End If
-        chkRxLineMute.Checked = GetLinePlayBackMute(_Int)
-        If _Int = 0 Then
+        chkRxLineMute.Checked = GetLinePlayBackMute(errorCode)
+        If errorCode = 0 Then
             chkRxLineMute.Enabled = True
         Else
             chkRxLineMute.Enabled = False
             chkRxLineMute.Checked = False
         End If
 
-        sldRecord.Value = GetLineRecordVolume(_Int)
-        If _Int = 0 Then
+        sldRecord.Value = GetLineRecordVolume(errorCode)
+        If errorCode = 0 Then
             sldRecord.Enabled = True
             lblRecordLine.Enabled = True
         Else
@@ -299,8 +299,8 @@ Public Class frmSound
             lblRecordLine.Enabled = False
         End If
 
-        chkNoMonitor.Checked = GetNoMonitor(_Int)
-        If _Int = 0 Then
+        chkNoMonitor.Checked = GetNoMonitor(errorCode)
+        If errorCode = 0 Then
             chkNoMonitor.Enabled = True
         Else
             chkNoMonitor.Enabled = False
@@ -309,23 +309,23 @@ Public Class frmSound
     End Sub
 
     Private Sub frmSound_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim s As String
+        Dim levels As String
 
         Windows.SaveWindowPos(Me)
-        Dim _Int As Integer = 0
+        Dim errorCode As Integer = 0
         Dim _mic As Boolean = False
 
         ' Levels are saved for the device already open first. The card is then reopened on the
         ' other output so both Tx and Rx levels get saved. It ends closed.
         If TabControl1.SelectedIndex = 0 Then
             Try
-                _mic = GetMicPlayBackMute(_Int)
+                _mic = GetMicPlayBackMute(errorCode)
                 ' The prompt appears only when the mute state was read (status 0) and microphone
                 ' playback is not muted.
-                If _Int = 0 AndAlso _mic = False Then
+                If errorCode = 0 AndAlso _mic = False Then
                     If MsgBox("Tx Playback Microphone should be Muted." + vbCr + vbCr + "Mute Now?",
                     vbQuestion + vbYesNo, Application.ProductName) = vbYes Then
-                        SetMicPlayBackMute(True, _Int)
+                        SetMicPlayBackMute(True, errorCode)
                     End If
                 End If
 
@@ -337,11 +337,11 @@ Public Class frmSound
                 ' The Rx output is opened here so that the next prompt and save apply to it.
                 OpenSoundCard(frmMain.RxOutputGuid.ToString, My.Forms.frmMain.MicInputGuid.ToString, My.Forms.frmMain.LineInputGuid.ToString)
 
-                _mic = GetMicPlayBackMute(_Int)
-                If _Int = 0 AndAlso _mic = False Then
+                _mic = GetMicPlayBackMute(errorCode)
+                If errorCode = 0 AndAlso _mic = False Then
                     If MsgBox("Rx Playback Microphone should be Muted." + vbCr + vbCr + "Mute Now?",
                     vbQuestion + vbYesNo, Application.ProductName) = vbYes Then
-                        SetMicPlayBackMute(True, _Int)
+                        SetMicPlayBackMute(True, errorCode)
                     End If
                 End If
 
@@ -352,11 +352,11 @@ Public Class frmSound
         Else
             Try
 
-                _mic = GetMicPlayBackMute(_Int)
-                If _Int = 0 AndAlso _mic = False Then
+                _mic = GetMicPlayBackMute(errorCode)
+                If errorCode = 0 AndAlso _mic = False Then
                     If MsgBox("Rx Playback Microphone should be Muted." + vbCr + vbCr + "Mute Now?",
                     vbQuestion + vbYesNo, Application.ProductName) = vbYes Then
-                        SetMicPlayBackMute(True, _Int)
+                        SetMicPlayBackMute(True, errorCode)
                     End If
                 End If
 
@@ -365,11 +365,11 @@ Public Class frmSound
                 ' The Tx output is opened here so that the next prompt and save apply to it.
                 OpenSoundCard(frmMain.OutputGuid.ToString, My.Forms.frmMain.MicInputGuid.ToString, My.Forms.frmMain.LineInputGuid.ToString)
 
-                _mic = GetMicPlayBackMute(_Int)
-                If _Int = 0 AndAlso _mic = False Then
+                _mic = GetMicPlayBackMute(errorCode)
+                If errorCode = 0 AndAlso _mic = False Then
                     If MsgBox("Tx Playback Microphone should be Muted." + vbCr + vbCr + "Mute Now?",
                     vbQuestion + vbYesNo, Application.ProductName) = vbYes Then
-                        SetMicPlayBackMute(True, _Int)
+                        SetMicPlayBackMute(True, errorCode)
                     End If
                 End If
 
@@ -382,24 +382,24 @@ Public Class frmSound
 
 
         Try
-            Dim _Value As Short = -1
+            Dim status As Short = -1
 
             If frmMain.WaveMixer IsNot Nothing Then
-                s = frmMain.WaveMixer.GetMixerState(_Value)
+                levels = frmMain.WaveMixer.GetMixerState(status)
                 ' The state is saved only when the read reports status 0 and returns a string.
-                If _Value = 0 AndAlso s IsNot Nothing Then
-                    SaveSetting(CurrentPreset, "Devices", "WaveLevels", s)
+                If status = 0 AndAlso levels IsNot Nothing Then
+                    SaveSetting(CurrentPreset, "Devices", "WaveLevels", levels)
                 End If
             End If
         Catch _Exceptioin As Exception
         End Try
 
         Try
-            Dim _Value As Short = -1
+            Dim status As Short = -1
             If frmMain.RxMixer IsNot Nothing Then
-                s = frmMain.RxMixer.GetMixerState(_Value)
-                If _Value = 0 AndAlso s IsNot Nothing Then
-                    SaveSetting(CurrentPreset, "Devices", "RxWaveLevels", s)
+                levels = frmMain.RxMixer.GetMixerState(status)
+                If status = 0 AndAlso levels IsNot Nothing Then
+                    SaveSetting(CurrentPreset, "Devices", "RxWaveLevels", levels)
                 End If
                 ' SoundCardOpen is cleared only when RxMixer exists.
                 SoundCardOpen = False
@@ -419,29 +419,29 @@ Public Class frmSound
     End Sub
 
     Private Sub sldMaster_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldMaster.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
         ' The status output is not checked. Failures are ignored.
-        SetMasterVolume(sldMaster.Value, _Dummy)
+        SetMasterVolume(sldMaster.Value, errorCode)
     End Sub
 
     Private Sub sldWave_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldWave.Scroll
-        Dim _Long As Integer
+        Dim level As Integer
 
         ' This is the inverse of the read scaling. Slider value 100 writes 65500 (100 * 655), and
         ' 50 writes 32750.
-        _Long = sldWave.Value * ((256 * 256) \ 100)
+        level = sldWave.Value * ((256 * 256) \ 100)
         With frmMain.WaveMixer
             .ControlNumber = WaveVolumeControlNumber
-            .PutNewControlValue(0, _Long)
+            .PutNewControlValue(0, level)
             .CommitNewControlValue()
         End With
     End Sub
 
     Private Sub chkMasterMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMasterMute.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMasterMute(chkMasterMute.Checked, _Dummy)
+        SetMasterMute(chkMasterMute.Checked, errorCode)
     End Sub
     Private Sub chkWaveMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkWaveMute.CheckedChanged
         With frmMain.WaveMixer
@@ -454,21 +454,21 @@ Public Class frmSound
     End Sub
 
     Private Sub sldPlayMic_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldPlayMic.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMicPlayBack(sldPlayMic.Value, _Dummy)
+        SetMicPlayBack(sldPlayMic.Value, errorCode)
     End Sub
 
     Private Sub sldPlayLine_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldPlayLine.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetLinePlayBack(sldPlayLine.Value, _Dummy)
+        SetLinePlayBack(sldPlayLine.Value, errorCode)
     End Sub
 
     Private Sub sldRecord_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldRecord.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetLineRecordVolume(sldRecord.Value, _Dummy)
+        SetLineRecordVolume(sldRecord.Value, errorCode)
 
         ' A device whose description contains "virtual" gets its gain stored in LineInVirtualGain.
         ' -1 marks a non-virtual device.
@@ -480,21 +480,21 @@ Public Class frmSound
     End Sub
 
     Private Sub chkMicPlayMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkMicPlayMute.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMicPlayBackMute(chkMicPlayMute.Checked, _Dummy)
+        SetMicPlayBackMute(chkMicPlayMute.Checked, errorCode)
     End Sub
 
     Private Sub chkPlayLineMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkPlayLineMute.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetLinePlayBackMute(chkPlayLineMute.Checked, _Dummy)
+        SetLinePlayBackMute(chkPlayLineMute.Checked, errorCode)
     End Sub
 
     Private Sub chkBoost_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBoost.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMicBoost(chkBoost.Checked, _Dummy)
+        SetMicBoost(chkBoost.Checked, errorCode)
     End Sub
 
     Private Sub cmdOkay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOkay.Click
@@ -502,9 +502,9 @@ Public Class frmSound
     End Sub
 
     Private Sub sldRecordMic_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldRecordMic.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMicRecordVolume(sldRecordMic.Value, _Dummy)
+        SetMicRecordVolume(sldRecordMic.Value, errorCode)
 
         ' A device whose description contains "virtual" gets its gain stored in MicVirtualGain. -1
         ' marks a non-virtual device.
@@ -532,18 +532,18 @@ Public Class frmSound
     End Sub
 
     Private Sub sldMicBoost_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldMicBoost.Scroll
-        Dim _Int As Integer, _Double As Single
+        Dim errorCode As Integer, steps As Single
 
         ' This snaps the value to the nearest multiple of SmallChange, rounding halves up. With
         ' step 10, 14 becomes 10 and 15 becomes 20.
         If sldMicBoost.Value Mod sldMicBoost.SmallChange <> 0 Then
-            _Double = CSng(sldMicBoost.Value / sldMicBoost.SmallChange)
-            _Double = Math.Round(_Double, MidpointRounding.AwayFromZero)
-            sldMicBoost.Value = CInt(_Double * sldMicBoost.SmallChange)
+            steps = CSng(sldMicBoost.Value / sldMicBoost.SmallChange)
+            steps = Math.Round(steps, MidpointRounding.AwayFromZero)
+            sldMicBoost.Value = CInt(steps * sldMicBoost.SmallChange)
         End If
         lblBoostSlider.Text = "+" & sldMicBoost.Value.ToString & " dB"
 
-        SetMicSliderBoost(Convert.ToInt32(sldMicBoost.Value), _Int)
+        SetMicSliderBoost(Convert.ToInt32(sldMicBoost.Value), errorCode)
     End Sub
 
     Private Sub sldInputGate_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles sldInputGate.Scroll
@@ -556,8 +556,8 @@ Public Class frmSound
     End Sub
 
     Private Sub chkNoMonitor_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNoMonitor.CheckedChanged
-        Dim _Int As Integer
-        SetNoMonitor(chkNoMonitor.Checked, _Int)
+        Dim errorCode As Integer
+        SetNoMonitor(chkNoMonitor.Checked, errorCode)
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         frmAudioWizard.ShowDialog()
@@ -568,40 +568,40 @@ Public Class frmSound
     End Sub
 
     Private Sub sldRxMaster_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldRxMaster.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMasterVolume(sldRxMaster.Value, _Dummy)
+        SetMasterVolume(sldRxMaster.Value, errorCode)
     End Sub
 
     Private Sub sldRxWave_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldRxWave.Scroll
-        Dim _Long As Integer
+        Dim level As Integer
 
         ' The same inverse scaling as sldWave_Scroll, so 100 writes 65500.
-        _Long = sldRxWave.Value * ((256 * 256) \ 100)
+        level = sldRxWave.Value * ((256 * 256) \ 100)
         With frmMain.RxMixer
             ' This writes to the control number found by the most recent scan.
             .ControlNumber = WaveVolumeControlNumber
-            .PutNewControlValue(0, _Long)
+            .PutNewControlValue(0, level)
             .CommitNewControlValue()
         End With
     End Sub
 
     Private Sub sldRxPlayMic_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldRxPlayMic.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMicPlayBack(sldRxPlayMic.Value, _Dummy)
+        SetMicPlayBack(sldRxPlayMic.Value, errorCode)
     End Sub
 
     Private Sub sldRxPlayLine_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldRxPlayLine.Scroll
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetLinePlayBack(sldRxPlayLine.Value, _Dummy)
+        SetLinePlayBack(sldRxPlayLine.Value, errorCode)
     End Sub
 
     Private Sub chkRxMasterMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRxMasterMute.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMasterMute(chkRxMasterMute.Checked, _Dummy)
+        SetMasterMute(chkRxMasterMute.Checked, errorCode)
     End Sub
 
     Private Sub chkRXWaveMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRXWaveMute.CheckedChanged
@@ -614,15 +614,15 @@ Public Class frmSound
     End Sub
 
     Private Sub chkRxPlayMicMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRxPlayMicMute.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetMicPlayBackMute(chkRxPlayMicMute.Checked, _Dummy)
+        SetMicPlayBackMute(chkRxPlayMicMute.Checked, errorCode)
     End Sub
 
     Private Sub chkRxLineMute_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRxLineMute.CheckedChanged
-        Dim _Dummy As Integer
+        Dim errorCode As Integer
 
-        SetLinePlayBackMute(chkRxLineMute.Checked, _Dummy)
+        SetLinePlayBackMute(chkRxLineMute.Checked, errorCode)
     End Sub
 
 End Class

@@ -7,20 +7,20 @@ Public Class frmVacLevels
     Private Sub frmVacLevels_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim volume As Single
         Dim db As Single
-        Dim b As Integer
+        Dim errorCode As Integer
         Dim select1 As Short
 
         GetWindowPos(Me)
         'Volume trackbars
         Try
             ' A value outside 0-100 throws, skipping the remaining reads in this block.
-            sldMaster.Value = GetVirtualVolume(b)
+            sldMaster.Value = GetVirtualVolume(errorCode)
             ' Setting Checked raises CheckedChanged when the value differs, which sends the mute
             ' back and rewrites the preset setting.
-            chkVacMasterMute.Checked = GetVirtualMute(b) 'Still need ByRef
+            chkVacMasterMute.Checked = GetVirtualMute(errorCode) 'Still need ByRef
 
             ' A return of 0 means success; otherwise the slider is zeroed and disabled.
-            If frmMain.VACMixer.GetGenericVolume(1024, 31, volume, db) = 0 Then
+            If frmMain.VACMixer.GetGenericVolume(MSSMIX_DEST_GENERIC_PLAYBACK, MSSMIX_SOURCE_WAVEOUT, volume, db) = 0 Then
                 sldWave.Value = volume
                 sldWave.Enabled = True
             Else
@@ -28,7 +28,7 @@ Public Class frmVacLevels
                 sldWave.Enabled = False
             End If
 
-            If frmMain.VACMixer.GetGenericSelect(1024, 31, select1) = 0 Then
+            If frmMain.VACMixer.GetGenericSelect(MSSMIX_DEST_GENERIC_PLAYBACK, MSSMIX_SOURCE_WAVEOUT, select1) = 0 Then
                 chkVacWaveMute.Enabled = True
                 ' Here a select of 0 means muted, the reverse of the master mute flag.
                 If select1 = 0 Then
@@ -56,7 +56,7 @@ Public Class frmVacLevels
 
     Private Sub sldWave_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldWave.Scroll
         ' The wave level is not saved to the preset, unlike the master level.
-        frmMain.VACMixer.SetGenericVolume(1024, 31, sender.value, sender.value)
+        frmMain.VACMixer.SetGenericVolume(MSSMIX_DEST_GENERIC_PLAYBACK, MSSMIX_SOURCE_WAVEOUT, sender.value, sender.value)
     End Sub
 
     Private Sub sldMaster_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sldMaster.Scroll
@@ -85,7 +85,7 @@ Public Class frmVacLevels
             select1 = 1
         End If
 
-        frmMain.VACMixer.SetGenericSelect(1024, 31, select1)
+        frmMain.VACMixer.SetGenericSelect(MSSMIX_DEST_GENERIC_PLAYBACK, MSSMIX_SOURCE_WAVEOUT, select1)
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
