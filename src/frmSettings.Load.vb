@@ -241,7 +241,7 @@ ErrorHandler:
     ''' <summary>
     ''' Wired to TabControl1, so F1 works only while the tab control has focus.
     ''' </summary>
-    Private Sub frmSettings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TabControl1.KeyDown
+    Private Sub TabControl1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TabControl1.KeyDown
         If e.KeyCode = Keys.F1 Then btnHelp.PerformClick()
     End Sub
 

@@ -10,7 +10,7 @@ Partial Public Class frmSettings
     ''' This handles KeyUp only, so text that arrives without a key press is checked only by the
     ''' Leave handler.
     ''' </summary>
-    Private Sub txtIcomCiv_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtIcomCiv.KeyUp
+    Private Sub txtIcomCiv_KeyUp(ByVal sender As Object, ByVal e As EventArgs) Handles txtIcomCiv.KeyUp
         Dirty = True
         cmdApply.Enabled = True
         Try
@@ -158,7 +158,7 @@ Partial Public Class frmSettings
         SaveSetting(CurrentPreset, "SerialPort", sender.name, sender.text.toupper)
     End Sub
 
-    Private Sub txtCatCivAddress_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtCatCivAddress.KeyUp
+    Private Sub txtCatCivAddress_KeyUp(ByVal sender As Object, ByVal e As EventArgs) Handles txtCatCivAddress.KeyUp
         Dirty = True
         cmdApply.Enabled = True
         Try
@@ -280,7 +280,7 @@ Partial Public Class frmSettings
 
     End Sub
 
-    Private Sub cmbDefaults_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbDefaultList.SelectedIndexChanged
+    Private Sub cmbDefaultList_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbDefaultList.SelectedIndexChanged
         Dim sel As String = cmbDefaultList.SelectedItem
         ' Select Case True takes the first matching branch, so a name containing "Ic" gets Icom
         ' defaults even if it also contains another maker's tag.
@@ -438,7 +438,7 @@ Partial Public Class frmSettings
         Help.ShowHelp(HelpParent, Application.StartupPath & "\equalizer_net.chm", HelpNavigator.TopicId, HelpMsg)
     End Sub
 
-    Private Sub txtCallSign_TextChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCallSign.TextChanged
+    Private Sub txtCallSign_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCallSign.TextChanged
         cmdApply.Enabled = True
         Dirty = True
     End Sub

@@ -555,7 +555,7 @@ Public Class frmSound
         Label5.Text = sldInputGate.Value.ToString
     End Sub
 
-    Private Sub chkNoMonitor_CheckedChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNoMonitor.CheckedChanged
+    Private Sub chkNoMonitor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkNoMonitor.CheckedChanged
         Dim errorCode As Integer
         SetNoMonitor(chkNoMonitor.Checked, errorCode)
     End Sub

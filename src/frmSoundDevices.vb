@@ -549,7 +549,7 @@ Public Class frmSoundDevices
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDisableVac.CheckedChanged
+    Private Sub chkDisableVac_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDisableVac.CheckedChanged
 
 
         Dirty = True
