@@ -250,8 +250,7 @@ Module HRD
 
             ' UnicodeEncoding is UTF-16 little-endian, matching MakeHRD5Command. An empty or
             ' missing reply yields length 0 and so "".
-            Dim HRDstr As String = New UnicodeEncoding().GetString(ResponseArray)
-            Return HRDstr
+            Return New UnicodeEncoding().GetString(ResponseArray)
         Catch ex As Exception
         End Try
 
@@ -280,8 +279,7 @@ Module HRD
 
     Private Function MakeHRD5Command(ByVal command As String) As Byte()
         Dim encoder As New UnicodeEncoding()
-        Dim betyearray As Byte() = New Byte(encoder.GetByteCount(command)) {}
-        betyearray = encoder.GetBytes(command)
+        Dim commandBytes As Byte() = encoder.GetBytes(command)
 
         '[-- assemble the whole message from here
         ' length of message (as LONG) LH LH LH LH
@@ -295,32 +293,32 @@ Module HRD
         ' For "get id" (12 UTF-16 bytes) this gives 33, and the array holds 34 bytes. Text fills
         ' bytes 16 to 27 and the rest stay zero as the terminator.
         Dim messageLength As Integer = 15 + encoder.GetByteCount(command) + 6
-        Dim dataa As Byte() = New Byte(messageLength) {}
+        Dim message As Byte() = New Byte(messageLength) {}
 
-        Array.Copy(BitConverter.GetBytes(messageLength), 0, dataa, 0, 4)
-        dataa(4) = &HCD
-        dataa(5) = &HAB
-        dataa(6) = &H34
-        dataa(7) = &H12
-        dataa(8) = &H34
-        dataa(9) = &H12
-        dataa(10) = &HCD
-        dataa(11) = &HAB
-        dataa(12) = &H0
-        dataa(13) = &H0
-        dataa(14) = &H0
-        dataa(15) = &H0
+        Array.Copy(BitConverter.GetBytes(messageLength), 0, message, 0, 4)
+        message(4) = &HCD
+        message(5) = &HAB
+        message(6) = &H34
+        message(7) = &H12
+        message(8) = &H34
+        message(9) = &H12
+        message(10) = &HCD
+        message(11) = &HAB
+        message(12) = &H0
+        message(13) = &H0
+        message(14) = &H0
+        message(15) = &H0
 
-        For i As Integer = 0 To dataa.Length
+        For i As Integer = 0 To message.Length
             If i > 15 Then
-                If j < betyearray.Length Then
-                    dataa(i) = betyearray(j)
+                If j < commandBytes.Length Then
+                    message(i) = commandBytes(j)
                     j = j + 1
                 End If
             End If
         Next
 
-        Return dataa
+        Return message
     End Function
 
     Public Function GetHrdTx() As Boolean

@@ -346,22 +346,22 @@ Partial Public Class frmMain
 
 
                 If Not dsb Is Nothing Then
-                    Dim buff2 As Byte() = New Byte(dsb.Caps.BufferBytes - 1) {}
-                    dsb.Write(0, buff2, LockFlag.EntireBuffer)
+                    Dim silence As Byte() = New Byte(dsb.Caps.BufferBytes - 1) {}
+                    dsb.Write(0, silence, LockFlag.EntireBuffer)
                 End If
                 If Not RXdsb Is Nothing Then
-                    Dim buff3 As Byte() = New Byte(RXdsb.Caps.BufferBytes - 1) {}
-                    RXdsb.Write(0, buff3, LockFlag.EntireBuffer)
+                    Dim silence As Byte() = New Byte(RXdsb.Caps.BufferBytes - 1) {}
+                    RXdsb.Write(0, silence, LockFlag.EntireBuffer)
                 End If
 
                 If Not dscbLine Is Nothing Then
                     dscbLine.Stop()
-                    Dim buff4 As Byte() = New Byte(dscbLine.Caps.BufferBytes - 1) {}
-                    dscbLine.Write(0, buff4, 0)
+                    Dim silence As Byte() = New Byte(dscbLine.Caps.BufferBytes - 1) {}
+                    dscbLine.Write(0, silence, LockFlag.None)
                 End If
                 If Not dscbMic Is Nothing Then
-                    Dim buff4 As Byte() = New Byte(dscbMic.Caps.BufferBytes - 1) {}
-                    dscbMic.Write(0, buff4, 0)
+                    Dim silence As Byte() = New Byte(dscbMic.Caps.BufferBytes - 1) {}
+                    dscbMic.Write(0, silence, LockFlag.None)
                     dscbMic.Start(True)
                 End If
             Catch ex As Exception
@@ -411,24 +411,24 @@ Partial Public Class frmMain
             Try
 
                 If Not dsb Is Nothing Then
-                    Dim buff2 As Byte() = New Byte(dsb.Caps.BufferBytes - 1) {}
-                    dsb.Write(0, buff2, LockFlag.EntireBuffer)
+                    Dim silence As Byte() = New Byte(dsb.Caps.BufferBytes - 1) {}
+                    dsb.Write(0, silence, LockFlag.EntireBuffer)
                 End If
                 If Not RXdsb Is Nothing Then
-                    Dim buff3 As Byte() = New Byte(RXdsb.Caps.BufferBytes - 1) {}
-                    RXdsb.Write(0, buff3, LockFlag.EntireBuffer)
+                    Dim silence As Byte() = New Byte(RXdsb.Caps.BufferBytes - 1) {}
+                    RXdsb.Write(0, silence, LockFlag.EntireBuffer)
                 End If
 
                 ' Mirror of SetEqTx: mic capture is stopped and line capture is restarted looping.
                 If Not dscbMic Is Nothing Then
                     dscbMic.Stop()
-                    Dim buff4 As Byte() = New Byte(dscbMic.Caps.BufferBytes - 1) {}
-                    dscbMic.Write(0, buff4, 0)
+                    Dim silence As Byte() = New Byte(dscbMic.Caps.BufferBytes - 1) {}
+                    dscbMic.Write(0, silence, LockFlag.None)
                 End If
                 If Not dscbLine Is Nothing Then
                     dscbLine.Stop()
-                    Dim buff4 As Byte() = New Byte(dscbLine.Caps.BufferBytes - 1) {}
-                    dscbLine.Write(0, buff4, 0)
+                    Dim silence As Byte() = New Byte(dscbLine.Caps.BufferBytes - 1) {}
+                    dscbLine.Write(0, silence, LockFlag.None)
                     dscbLine.Start(True)
                 End If
 
