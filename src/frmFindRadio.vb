@@ -268,7 +268,7 @@ Public Class frmFindRadio
                  RadioModel.ToLower.Contains("elecraft"),
                  RadioModel.ToLower.Contains("ken"),
                  RadioModel.ToLower.Contains("smart")
-                Dim s As String = ""
+                Dim reply As String = ""
                 Try
                     ' Unsolicited data is drained twice so only the FA reply is left to read.
                     Port.Write("AI0;AI0;")
@@ -280,13 +280,13 @@ Public Class frmFindRadio
                 Catch ex As Exception
                 End Try
                 Try
-                    s = Port.ReadTo(";")
+                    reply = Port.ReadTo(";")
                 Catch ex As Exception
                     Return False
                 End Try
                 ' ReadTo excludes the ';'. "FA00014074000" passes, while any reply containing "?"
                 ' or shorter than three characters fails.
-                Return (s.Contains("FA") And Not s.Contains("?") And s.Length > 2)
+                Return (reply.Contains("FA") And Not reply.Contains("?") And reply.Length > 2)
             Case RadioModel.ToLower.Contains("ic")
                 Dim buf(5) As Byte
                 buf(0) = &HFE
@@ -347,17 +347,17 @@ Public Class frmFindRadio
                 End Try
             Case RadioModel.ToLower.Contains("flex")
                 Port.ReadExisting()
-                Dim s As String = ""
+                Dim reply As String = ""
                 Try
                     Port.Write("ZZFA;ZZFA;")
                 Catch ex As Exception
                 End Try
                 Try
-                    s = Port.ReadTo(";")
+                    reply = Port.ReadTo(";")
                 Catch ex As Exception
                 End Try
-                ' Read errors leave s empty, which fails the test.
-                Return (s.Contains("ZZFA") AndAlso s.Length > 4)
+                ' Read errors leave reply empty, which fails the test.
+                Return (reply.Contains("ZZFA") AndAlso reply.Length > 4)
             Case Else
                 Return False
         End Select

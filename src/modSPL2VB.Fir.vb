@@ -337,19 +337,19 @@ Module modSPL2VB
 	End Sub
 	
 	''' <summary>
-	''' step_Renamed and Leak are Single in every LMS init, including the Double and DCplx forms. A
+	''' step and Leak are Single in every LMS init, including the Double and DCplx forms. A
 	''' Double value given by the caller is narrowed to Single on the way in.
 	''' </summary>
-	Public Sub nspsLmslInit(ByVal lmsType As Integer, ByRef taps As Single(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspsLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, tapStPtr)
+	Public Sub nspsLmslInit(ByVal lmsType As Integer, ByRef taps As Single(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspsLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, tapStPtr)
 	End Sub
 	
 	''' <summary>
 	''' The LMS Mr forms take only a down factor and down phase, with no up-sampling pair, and place
 	''' them after errDly.
 	''' </summary>
-	Public Sub nspsLmslInitMr(ByVal lmsType As Integer, ByRef taps As Single(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspsLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, downFactor, downPhase, tapStPtr)
+	Public Sub nspsLmslInitMr(ByVal lmsType As Integer, ByRef taps As Single(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspsLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, downFactor, downPhase, tapStPtr)
 	End Sub
 	
 	''' <summary>
@@ -360,36 +360,36 @@ Module modSPL2VB
         nspsLmslInitDlylP(tapStPtr, dlyl(LBound(dlyl)), adaptB, dlyStPtr)
 	End Sub
 	
-	Public Sub nspcLmslInit(ByVal lmsType As Integer, ByRef taps As SCplx(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspcLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, tapStPtr)
+	Public Sub nspcLmslInit(ByVal lmsType As Integer, ByRef taps As SCplx(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspcLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, tapStPtr)
 	End Sub
 	
-	Public Sub nspcLmslInitMr(ByVal lmsType As Integer, ByRef taps As SCplx(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspcLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, downFactor, downPhase, tapStPtr)
+	Public Sub nspcLmslInitMr(ByVal lmsType As Integer, ByRef taps As SCplx(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspcLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, downFactor, downPhase, tapStPtr)
 	End Sub
 	
 	Public Sub nspcLmslInitDlyl(ByRef tapStPtr As NSPLmsTapState, ByRef dlyl As SCplx(), ByVal adaptB As Integer, ByRef dlyStPtr As NSPLmsDlyState)
         nspcLmslInitDlylP(tapStPtr, dlyl(LBound(dlyl)), adaptB, dlyStPtr)
 	End Sub
 	
-	Public Sub nspdLmslInit(ByVal lmsType As Integer, ByRef taps As Double(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspdLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, tapStPtr)
+	Public Sub nspdLmslInit(ByVal lmsType As Integer, ByRef taps As Double(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspdLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, tapStPtr)
 	End Sub
 	
-	Public Sub nspdLmslInitMr(ByVal lmsType As Integer, ByRef taps As Double(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspdLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, downFactor, downPhase, tapStPtr)
+	Public Sub nspdLmslInitMr(ByVal lmsType As Integer, ByRef taps As Double(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspdLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, downFactor, downPhase, tapStPtr)
 	End Sub
 	
 	Public Sub nspdLmslInitDlyl(ByRef tapStPtr As NSPLmsTapState, ByRef dlyl As Double(), ByVal adaptB As Integer, ByRef dlyStPtr As NSPLmsDlyState)
         nspdLmslInitDlylP(tapStPtr, dlyl(LBound(dlyl)), adaptB, dlyStPtr)
 	End Sub
 	
-	Public Sub nspzLmslInit(ByVal lmsType As Integer, ByRef taps As DCplx(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspzLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, tapStPtr)
+	Public Sub nspzLmslInit(ByVal lmsType As Integer, ByRef taps As DCplx(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspzLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, tapStPtr)
 	End Sub
 	
-	Public Sub nspzLmslInitMr(ByVal lmsType As Integer, ByRef taps As DCplx(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
-        nspzLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, Leak, errDly, downFactor, downPhase, tapStPtr)
+	Public Sub nspzLmslInitMr(ByVal lmsType As Integer, ByRef taps As DCplx(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByVal downFactor As Integer, ByVal downPhase As Integer, ByRef tapStPtr As NSPLmsTapState)
+        nspzLmslInitMrP(lmsType, taps(LBound(taps)), tapsLenn, [step], Leak, errDly, downFactor, downPhase, tapStPtr)
 	End Sub
 	
 	Public Sub nspzLmslInitDlyl(ByRef tapStPtr As NSPLmsTapState, ByRef dlyl As DCplx(), ByVal adaptB As Integer, ByRef dlyStPtr As NSPLmsDlyState)
@@ -400,7 +400,7 @@ Module modSPL2VB
 	''' The 16-bit LMS init takes no Leak value, uses a Single taps array, and fills an
 	''' NSPWLmsTapState rather than an NSPLmsTapState.
 	''' </summary>
-	Public Sub nspwLmslInit(ByVal lmsType As Integer, ByRef taps As Single(), ByVal tapsLenn As Integer, ByVal step_Renamed As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPWLmsTapState)
-        nspwLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, step_Renamed, errDly, tapStPtr)
+	Public Sub nspwLmslInit(ByVal lmsType As Integer, ByRef taps As Single(), ByVal tapsLenn As Integer, ByVal [step] As Single, ByVal errDly As Integer, ByRef tapStPtr As NSPWLmsTapState)
+        nspwLmslInitP(lmsType, taps(LBound(taps)), tapsLenn, [step], errDly, tapStPtr)
 	End Sub
 End Module

@@ -751,11 +751,11 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspsLmsInit(ByVal lmsType As Int32, ByRef tapVals() As Single, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspsLmsInit(ByVal lmsType As Int32, ByRef tapVals() As Single, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
         ' lmsType is a raw Int32, and nothing here limits it to the listed types. tapsLenn is not
         ' compared with tapVals.Length or dlyVals.Length, and both arrays must be non-empty
         ' because their first elements are indexed.
-        nspsLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, statePtr)
+        nspsLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, statePtr)
     End Sub
     'Procedure : 	   nspsLmsInitMr
     '
@@ -780,10 +780,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspsLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As Single, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspsLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As Single, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
         ' downFactor and downPhase are forwarded with no range check, placed after errDly and
         ' ahead of statePtr.
-        nspsLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, downFactor, downPhase, statePtr)
+        nspsLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, downFactor, downPhase, statePtr)
     End Sub
     'Procedure : 	   nspcLmsInit
     '
@@ -804,9 +804,9 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspcLmsInit(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As SCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
-        ' Taps and delays are complex, but step_Renamed and Leak stay Single.
-        nspcLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, statePtr)
+    Public Sub nspcLmsInit(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As SCplx, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+        ' Taps and delays are complex, but step and Leak stay Single.
+        nspcLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, statePtr)
     End Sub
     'Procedure : 	   nspcLmsInitMr
     '
@@ -831,10 +831,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspcLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As SCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspcLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As SCplx, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
         ' Multi-rate complex init. downFactor and downPhase are forwarded unchecked, as in
         ' nspsLmsInitMr.
-        nspcLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, downFactor, downPhase, statePtr)
+        nspcLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, downFactor, downPhase, statePtr)
     End Sub
     'Procedure : 	   nspscLmsInit
     '
@@ -855,10 +855,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspscLmsInit(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspscLmsInit(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
         ' Taps are complex SCplx while the delay values are real Single, so the two arrays have
         ' different element types.
-        nspscLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, statePtr)
+        nspscLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, statePtr)
     End Sub
     'Procedure : 	   nspscLmsInitMr
     '
@@ -879,10 +879,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspscLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspscLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As SCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Single, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
         ' Mixed real and complex multi-rate init, with the same argument order as the other Mr
         ' wrappers.
-        nspscLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, downFactor, downPhase, statePtr)
+        nspscLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, downFactor, downPhase, statePtr)
     End Sub
     'Procedure : 	   nspdLmsInit
     '
@@ -903,10 +903,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspdLmsInit(ByVal lmsType As Int32, ByRef tapVals() As Double, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
-        ' Taps and delay line are Double, yet step_Renamed and Leak are still Single, so the step
+    Public Sub nspdLmsInit(ByVal lmsType As Int32, ByRef tapVals() As Double, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+        ' Taps and delay line are Double, yet step and Leak are still Single, so the step
         ' and the leak carry only Single precision even here.
-        nspdLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, statePtr)
+        nspdLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, statePtr)
     End Sub
     'Procedure : 	   nspdLmsInitMr
     '
@@ -931,10 +931,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspdLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As Double, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspdLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As Double, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
         ' Double multi-rate init. errDly, downFactor and downPhase are Int32 values forwarded
         ' unchanged.
-        nspdLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, downFactor, downPhase, statePtr)
+        nspdLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, downFactor, downPhase, statePtr)
     End Sub
     'Procedure : 	   nspzLmsInit
     '
@@ -955,10 +955,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspzLmsInit(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As DCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspzLmsInit(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As DCplx, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
         ' DCplx taps and delays with a Single step and leak. Both arrays must hold at least one
         ' element.
-        nspzLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, statePtr)
+        nspzLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, statePtr)
     End Sub
     'Procedure : 	   nspzLmsInitMr
     '
@@ -983,9 +983,9 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspzLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As DCplx, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspzLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As DCplx, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
         ' DCplx multi-rate init. Nothing here checks that tapsLenn matches the length of tapVals.
-        nspzLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, downFactor, downPhase, statePtr)
+        nspzLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, downFactor, downPhase, statePtr)
     End Sub
     'Procedure : 	   nspdzLmsInit
     '
@@ -1006,9 +1006,9 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspdzLmsInit(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspdzLmsInit(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByRef statePtr As NSPLmsState)
         ' Complex DCplx taps with real Double delay values.
-        nspdzLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, statePtr)
+        nspdzLmsInitP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, statePtr)
     End Sub
     'Procedure : 	   nspdzLmsInitMr
     '
@@ -1029,10 +1029,10 @@ Partial Module modSPL2VB
     'Modifies : ALL               
     'Markets :     Audio, 
 
-    Public Sub nspdzLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
+    Public Sub nspdzLmsInitMr(ByVal lmsType As Int32, ByRef tapVals() As DCplx, ByVal tapsLenn As Int32, ByRef dlyVals() As Double, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Int32, ByVal downFactor As Int32, ByVal downPhase As Int32, ByRef statePtr As NSPLmsState)
         ' Mixed multi-rate init. downFactor and downPhase follow errDly, as in the other Mr
         ' wrappers.
-        nspdzLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), step_Renamed, Leak, errDly, downFactor, downPhase, statePtr)
+        nspdzLmsInitMrP(lmsType, tapVals(LBound(tapVals)), tapsLenn, dlyVals(LBound(dlyVals)), [step], Leak, errDly, downFactor, downPhase, statePtr)
     End Sub
     'Procedure : 	   nspsbLms
     '

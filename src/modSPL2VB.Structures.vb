@@ -101,12 +101,12 @@ Partial Module modSPL2VB
     End Structure
 
     ''' <summary>
-    ''' step_Renamed and Last are SCplx here and in NSPVTrnglState, but Single in NSPSTrnglState and
+    ''' step and Last are SCplx here and in NSPVTrnglState, but Single in NSPSTrnglState and
     ''' NSPWTrnglState. The layouts differ even though the field names match.
     ''' </summary>
     Public Structure NSPCTrnglState
         Dim mag As Single  ' magnitude for tone
-        Dim step_Renamed As SCplx  ' step for tone
+        Dim [step] As SCplx  ' step for tone
         Dim step1 As Single  ' step1 for triangle
         Dim step2 As Single  ' step2 for triangle
         Dim st12 As Single  ' st12 ( step1 - step2 )
@@ -148,7 +148,7 @@ Partial Module modSPL2VB
 
     Public Structure NSPDTrnglState
         Dim mag As Double  ' magnitude for tone
-        Dim step_Renamed As Double  ' step for tone
+        Dim [step] As Double  ' step for tone
         Dim step1 As Double  ' step1 for triangle
         Dim step2 As Double  ' step2 for triangle
         Dim st12 As Double  ' st12 ( step1 - step2 )
@@ -246,7 +246,7 @@ Partial Module modSPL2VB
         ''' interchangeable.
         ''' </summary>
         Dim Leak As Single ' lest mean square leakage
-        Dim step_Renamed As Single ' least mean square step
+        Dim [step] As Single ' least mean square step
         Dim errDly As Int32 ' vector with step
         Dim type As Int32 ' least mean square alghorithm type Regular, Block, sign etc as enum value
     End Structure
@@ -265,7 +265,7 @@ Partial Module modSPL2VB
 
     Public Structure NSPSTrnglState
         Dim mag As Single  ' magnitude for tone
-        Dim step_Renamed As Single  ' step for tone
+        Dim [step] As Single  ' step for tone
         Dim step1 As Single  ' step1 for triangle
         Dim step2 As Single  ' step2 for triangle
         Dim st12 As Single  ' st12 ( step1 - step2 )
@@ -290,7 +290,7 @@ Partial Module modSPL2VB
 
     Public Structure NSPVTrnglState
         Dim mag As Single  ' magnitude for tone
-        Dim step_Renamed As SCplx  ' step for tone
+        Dim [step] As SCplx  ' step for tone
         Dim step1 As Single  ' step1 for triangle
         Dim step2 As Single  ' step2 for triangle
         Dim st12 As Single  ' st12 ( step1 - step2 )
@@ -321,18 +321,18 @@ Partial Module modSPL2VB
     Public Structure NSPWLmsTapState
         Dim FLTS As FirLmsTapState ' generic fir tap structure
         ''' <summary>
-        ''' An Int16 followed by a Single: sequential layout adds 2 bytes of padding so step_Renamed
+        ''' An Int16 followed by a Single: sequential layout adds 2 bytes of padding so step
         ''' starts on a 4-byte boundary.
         ''' </summary>
         Dim Leak As Int16 ' lest mean square leakage
-        Dim step_Renamed As Single ' least mean square step
+        Dim [step] As Single ' least mean square step
         Dim errDly As Int32 ' vector with step
         Dim type As Int32 ' least mean square alghorithm type Regular, Block, sign etc as enum value
     End Structure
 
     Public Structure NSPWTrnglState
         Dim mag As Single  ' magnitude for tone
-        Dim step_Renamed As Single  ' step for tone
+        Dim [step] As Single  ' step for tone
         Dim step1 As Single  ' step1 for triangle
         Dim step2 As Single  ' step2 for triangle
         Dim st12 As Single  ' st12 ( step1 - step2 )
@@ -634,7 +634,7 @@ Partial Module modSPL2VB
 
     Public Structure NSPZTrnglState
         Dim mag As Double  ' magnitude for tone
-        Dim step_Renamed As DCplx  ' step for tone
+        Dim [step] As DCplx  ' step for tone
         Dim step1 As Double  ' step1 for triangle
         Dim step2 As Double  ' step2 for triangle
         Dim st12 As Double  ' st12 ( step1 - step2 )

@@ -139,7 +139,7 @@ Namespace Global
         Private ReadOnly LmsFilters As New Dictionary(Of Integer, Double()())
         Private LastHandle As Integer
 
-        Public Sub nspdLmsInitP(ByVal lmsType As Integer, ByRef tapVals As Double, ByVal tapsLenn As Integer, ByRef dlyVals As Double, ByVal step_Renamed As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef statePtr As NSPLmsState)
+        Public Sub nspdLmsInitP(ByVal lmsType As Integer, ByRef tapVals As Double, ByVal tapsLenn As Integer, ByRef dlyVals As Double, ByVal [step] As Single, ByVal Leak As Single, ByVal errDly As Integer, ByRef statePtr As NSPLmsState)
             Dim taps(tapsLenn - 1) As Double, delay(tapsLenn - 1) As Double
             For i = 0 To tapsLenn - 1
                 taps(i) = Unsafe.Add(tapVals, i)
@@ -151,7 +151,7 @@ Namespace Global
                 statePtr.tapState.FLTS.taps = LastHandle
             End SyncLock
             statePtr.tapState.FLTS.lenn = tapsLenn
-            statePtr.tapState.step_Renamed = step_Renamed
+            statePtr.tapState.[step] = [step]
             statePtr.tapState.Leak = Leak
         End Sub
 
@@ -163,7 +163,7 @@ Namespace Global
                 filter = LmsFilters(statePtr.tapState.FLTS.taps)
             End SyncLock
             Dim taps = filter(0), delay = filter(1)
-            Dim rate = statePtr.tapState.step_Renamed, keep = 1 - statePtr.tapState.Leak
+            Dim rate = statePtr.tapState.[step], keep = 1 - statePtr.tapState.Leak
             For n = 0 To numIters - 1
                 Array.Copy(delay, 0, delay, 1, delay.Length - 1)
                 delay(0) = Unsafe.Add(inSamps, n)
