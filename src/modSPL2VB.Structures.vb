@@ -725,17 +725,17 @@ Partial Module modSPL2VB
         ' becomes an empty array. If a field holds no Chr(0) at all, InStr returns 0, Left
         ' receives -1 and raises ArgumentException, so the function fails instead of returning the
         ' full field.
-        Dim tmp As NSPLibVersion
-        tmp = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(nspGetLibVersionVBP(), GetType(NSPLibVersion)), NSPLibVersion)
+        Dim version As NSPLibVersion
+        version = CType(System.Runtime.InteropServices.Marshal.PtrToStructure(nspGetLibVersionVBP(), GetType(NSPLibVersion)), NSPLibVersion)
 
         ' InStr is 1-based. The comparison is binary, because Option Compare Text would treat
         ' Chr(0) as ignorable and find it at position 1.
-        tmp.Namee = Microsoft.VisualBasic.Left(tmp.Namee, InStr(1, tmp.Namee, Chr(0), CompareMethod.Binary) - 1)
-        tmp.InternalVersionn = Microsoft.VisualBasic.Left(tmp.InternalVersionn, InStr(1, tmp.InternalVersionn, Chr(0), CompareMethod.Binary) - 1)
-        tmp.Versionn = Microsoft.VisualBasic.Left(tmp.Versionn, InStr(1, tmp.Versionn, Chr(0), CompareMethod.Binary) - 1)
-        tmp.BuildDate = Microsoft.VisualBasic.Left(tmp.BuildDate, InStr(1, tmp.BuildDate, Chr(0), CompareMethod.Binary) - 1)
-        tmp.CallConv = Microsoft.VisualBasic.Left(tmp.CallConv, InStr(1, tmp.CallConv, Chr(0), CompareMethod.Binary) - 1)
-        Return tmp
+        version.Namee = Microsoft.VisualBasic.Left(version.Namee, InStr(1, version.Namee, Chr(0), CompareMethod.Binary) - 1)
+        version.InternalVersionn = Microsoft.VisualBasic.Left(version.InternalVersionn, InStr(1, version.InternalVersionn, Chr(0), CompareMethod.Binary) - 1)
+        version.Versionn = Microsoft.VisualBasic.Left(version.Versionn, InStr(1, version.Versionn, Chr(0), CompareMethod.Binary) - 1)
+        version.BuildDate = Microsoft.VisualBasic.Left(version.BuildDate, InStr(1, version.BuildDate, Chr(0), CompareMethod.Binary) - 1)
+        version.CallConv = Microsoft.VisualBasic.Left(version.CallConv, InStr(1, version.CallConv, Chr(0), CompareMethod.Binary) - 1)
+        Return version
     End Function
 
 #End Region
