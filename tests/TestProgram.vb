@@ -59,6 +59,10 @@ Module TestProgram
         My.MyProject.Forms.m_frmSettings?.Dispose()
         If My.MyProject.Forms.m_frmMain Is Nothing Then Exit Sub
         Dim main = My.MyProject.Forms.frmMain
+        ' A tune or identifier being sent ends first: its feeder unkeys through the window.
+        If TuneSignal Then main.StatusTune.PerformClick()
+        Dim feeder = CType(GetType(frmMain).GetField("CwFeeder", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main), Thread)
+        Pump(Function() feeder Is Nothing OrElse Not feeder.IsAlive, 10000)
         main.StopLooping()
         main.ClosePorts()
         main.NotifyIcon1.Dispose()
